@@ -4,24 +4,34 @@ Imports System.IO.Compression
 Partial Public Class Form3
     Inherits System.Windows.Forms.Form
 
+    Private Sub Form3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        SeihinForm_Load(Me)
+    End Sub
+
+End Class
+
+Partial Module Module1
+
     ''' <summary>
     ''' Fills every list and tree on this screen. The order of steps matters: ListBox3 has to be
     ''' complete before the combo boxes and trees are filled from it.
+    ''' Form3 and Form7 both run it, each on its own controls of the same names.
     ''' </summary>
-    Private Sub Form3_Load(sender As Object, e As EventArgs)
+    Public Sub SeihinForm_Load(F As Object)
+        With F.Controls
 
         Try
             ' With TabStop off, the Tab key skips these two radio buttons.
-            RadioButton1.TabStop = False
-            RadioButton2.TabStop = False
+            !RadioButton1.TabStop = False
+            !RadioButton2.TabStop = False
 
             '税込み税抜き表示
             If Config1 = "税抜き" Or Config1 = "" Then
                 ' An empty Config1 counts as tax-excluded, so the label shows 税抜き unless another
                 ' value is set.
-                Label35.Text = "(税抜き)"
+                !Label35.Text = "(税抜き)"
             Else
-                Label35.Text = "(税込み)"
+                !Label35.Text = "(税込み)"
             End If
 
             ' Config1 is tested above, before this call, so the label shows the value Config1 held
@@ -34,44 +44,44 @@ Partial Public Class Form3
             '品目分類用コンボボックスにアイテム追加
             For Each f1 As String In ItemBunrui
                 ' ComboBox29 lists the categories from ItemBunrui in their stored order.
-                ComboBox29.Items.Add(f1)
+                !ComboBox29.Items.Add(f1)
             Next
 
             '原価用コンボボックスにアイテム追加(フリーコスト)
-            ComboBox1.Items.Add("")
+            !ComboBox1.Items.Add("")
             ' Like ComboBox1 above, each cost list gets an empty entry before any items are added
             ' below. It always sits at index 0 and lets a slot stay without an item.
-            ComboBox2.Items.Add("")
-            ComboBox3.Items.Add("")
-            ComboBox4.Items.Add("")
-            ComboBox5.Items.Add("")
-            ComboBox6.Items.Add("")
-            ComboBox7.Items.Add("")
-            ComboBox8.Items.Add("")
-            ComboBox9.Items.Add("")
-            ComboBox10.Items.Add("")
-            ComboBox11.Items.Add("")
-            ComboBox12.Items.Add("")
-            ComboBox13.Items.Add("")
-            ComboBox14.Items.Add("")
-            ComboBox15.Items.Add("")
-            ComboBox15_1.Items.Add("")
-            ComboBox15_2.Items.Add("")
-            ComboBox15_3.Items.Add("")
-            ComboBox15_4.Items.Add("")
-            ComboBox15_5.Items.Add("")
-            ComboBox16.Items.Add("")
-            ComboBox17.Items.Add("")
-            ComboBox18.Items.Add("")
-            ComboBox19.Items.Add("")
-            ComboBox20.Items.Add("")
-            ComboBox21.Items.Add("")
-            ComboBox22.Items.Add("")
-            ComboBox23.Items.Add("")
-            ComboBox24.Items.Add("")
-            ComboBox25.Items.Add("")
-            ComboBox26.Items.Add("")
-            ComboBox27.Items.Add("")
+            !ComboBox2.Items.Add("")
+            !ComboBox3.Items.Add("")
+            !ComboBox4.Items.Add("")
+            !ComboBox5.Items.Add("")
+            !ComboBox6.Items.Add("")
+            !ComboBox7.Items.Add("")
+            !ComboBox8.Items.Add("")
+            !ComboBox9.Items.Add("")
+            !ComboBox10.Items.Add("")
+            !ComboBox11.Items.Add("")
+            !ComboBox12.Items.Add("")
+            !ComboBox13.Items.Add("")
+            !ComboBox14.Items.Add("")
+            !ComboBox15.Items.Add("")
+            !ComboBox15_1.Items.Add("")
+            !ComboBox15_2.Items.Add("")
+            !ComboBox15_3.Items.Add("")
+            !ComboBox15_4.Items.Add("")
+            !ComboBox15_5.Items.Add("")
+            !ComboBox16.Items.Add("")
+            !ComboBox17.Items.Add("")
+            !ComboBox18.Items.Add("")
+            !ComboBox19.Items.Add("")
+            !ComboBox20.Items.Add("")
+            !ComboBox21.Items.Add("")
+            !ComboBox22.Items.Add("")
+            !ComboBox23.Items.Add("")
+            !ComboBox24.Items.Add("")
+            !ComboBox25.Items.Add("")
+            !ComboBox26.Items.Add("")
+            !ComboBox27.Items.Add("")
 
             Try
 
@@ -99,9 +109,9 @@ Partial Public Class Form3
                             ' field0 = "A1", field1 = "Beef", field6 = "X" and field17 = "Meat"
                             ' becomes "X,A1,Beef,Meat". Entries with a non-empty field 6 go to
                             ' ListBox1 and the rest go to ListBox2.
-                            ListBox1.Items.Add(data(6) & "," & data(0) & "," & data(1) & "," & data(17))
+                            !ListBox1.Items.Add(data(6) & "," & data(0) & "," & data(1) & "," & data(17))
                         Else
-                            ListBox2.Items.Add(data(6) & "," & data(0) & "," & data(1) & "," & data(17))
+                            !ListBox2.Items.Add(data(6) & "," & data(0) & "," & data(1) & "," & data(17))
                         End If
 
                         '**************************************************************************
@@ -126,9 +136,9 @@ Partial Public Class Form3
                         ' least 14 fields. It builds the same four-part layout, so entries from
                         ' both files are handled alike below.
                         If data(2) <> "" Then
-                            ListBox1.Items.Add(data(2) & "," & data(0) & "," & data(1) & "," & data(13))
+                            !ListBox1.Items.Add(data(2) & "," & data(0) & "," & data(1) & "," & data(13))
                         Else
-                            ListBox2.Items.Add(data(2) & "," & data(0) & "," & data(1) & "," & data(13))
+                            !ListBox2.Items.Add(data(2) & "," & data(0) & "," & data(1) & "," & data(13))
                         End If
 
                         '**************************************************************************
@@ -142,12 +152,12 @@ Partial Public Class Form3
                 ' tree node.
                 Dim listItem As String = ""
 
-                For Each listItem In ListBox1.Items
-                    ListBox3.Items.Add(listItem)
+                For Each listItem In !ListBox1.Items
+                    !ListBox3.Items.Add(listItem)
                 Next
 
-                For Each listItem In ListBox2.Items
-                    ListBox3.Items.Add(listItem)
+                For Each listItem In !ListBox2.Items
+                    !ListBox3.Items.Add(listItem)
                 Next
 
 
@@ -171,138 +181,138 @@ Partial Public Class Form3
             ' positions would shift and items would land under the wrong category.
             Dim data1 As String = ""
             For Each data1 In GenBunrui
-                TreeView1.Nodes.Add(data1)
+                !TreeView1.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView2.Nodes.Add(data1)
+                !TreeView2.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView3.Nodes.Add(data1)
+                !TreeView3.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView4.Nodes.Add(data1)
+                !TreeView4.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView5.Nodes.Add(data1)
+                !TreeView5.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView6.Nodes.Add(data1)
+                !TreeView6.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView7.Nodes.Add(data1)
+                !TreeView7.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView8.Nodes.Add(data1)
+                !TreeView8.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView9.Nodes.Add(data1)
+                !TreeView9.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView10.Nodes.Add(data1)
+                !TreeView10.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView11.Nodes.Add(data1)
+                !TreeView11.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView12.Nodes.Add(data1)
+                !TreeView12.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView13.Nodes.Add(data1)
+                !TreeView13.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView14.Nodes.Add(data1)
+                !TreeView14.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView15.Nodes.Add(data1)
+                !TreeView15.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView16.Nodes.Add(data1)
+                !TreeView16.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView17.Nodes.Add(data1)
+                !TreeView17.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView18.Nodes.Add(data1)
+                !TreeView18.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView19.Nodes.Add(data1)
+                !TreeView19.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView20.Nodes.Add(data1)
+                !TreeView20.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView21.Nodes.Add(data1)
+                !TreeView21.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView22.Nodes.Add(data1)
+                !TreeView22.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView23.Nodes.Add(data1)
+                !TreeView23.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView24.Nodes.Add(data1)
+                !TreeView24.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView25.Nodes.Add(data1)
+                !TreeView25.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView26.Nodes.Add(data1)
+                !TreeView26.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView27.Nodes.Add(data1)
+                !TreeView27.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView28.Nodes.Add(data1)
+                !TreeView28.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView29.Nodes.Add(data1)
+                !TreeView29.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView30.Nodes.Add(data1)
+                !TreeView30.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView31.Nodes.Add(data1)
+                !TreeView31.Nodes.Add(data1)
             Next
             For Each data1 In GenBunrui
 
-                TreeView32.Nodes.Add(data1)
+                !TreeView32.Nodes.Add(data1)
             Next
 
 
             ' Each entry came from values split on commas, so no part holds a comma. Splitting
             ' again gives exactly four parts: index 1 is the code, 2 is the name and 3 is the
             ' category.
-            For Each data As String In ListBox3.Items
+            For Each data As String In !ListBox3.Items
 
                 Dim hinmoku() = Split(data, ",")
 
@@ -317,38 +327,38 @@ Partial Public Class Form3
 
                 ' Every cost list shows "code,name", for example "A1,Beef", after its empty entry
                 ' at index 0.
-                ComboBox1.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox2.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox3.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox4.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox5.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox6.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox7.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox8.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox9.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox10.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox11.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox12.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox13.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox14.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox15.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox15_1.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox15_2.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox15_3.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox15_4.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox15_5.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox16.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox17.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox18.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox19.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox20.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox21.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox22.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox23.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox24.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox25.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox26.Items.Add(hinmoku(1) & "," & hinmoku(2))
-                ComboBox27.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox1.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox2.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox3.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox4.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox5.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox6.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox7.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox8.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox9.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox10.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox11.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox12.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox13.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox14.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox15.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox15_1.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox15_2.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox15_3.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox15_4.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox15_5.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox16.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox17.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox18.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox19.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox20.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox21.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox22.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox23.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox24.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox25.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox26.Items.Add(hinmoku(1) & "," & hinmoku(2))
+                !ComboBox27.Items.Add(hinmoku(1) & "," & hinmoku(2))
 
                 ' i counts positions in GenBunrui, matching the top-node order built above. An
                 ' item whose category matches no entry gets no tree node. If a category name
@@ -357,7 +367,7 @@ Partial Public Class Form3
                 Dim data2 As String = ""
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView1.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView1.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -365,7 +375,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView2.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView2.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -373,7 +383,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView3.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView3.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -381,7 +391,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView4.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView4.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -389,7 +399,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView5.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView5.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -397,7 +407,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView6.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView6.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -405,7 +415,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView7.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView7.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -413,7 +423,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView8.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView8.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -421,7 +431,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView9.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView9.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -429,7 +439,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView10.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView10.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -437,7 +447,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView11.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView11.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -445,7 +455,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView12.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView12.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -453,7 +463,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView13.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView13.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -461,7 +471,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView14.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView14.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -469,7 +479,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView15.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView15.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -477,7 +487,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView16.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView16.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -485,7 +495,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView17.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView17.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -493,7 +503,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView18.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView18.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -501,7 +511,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView19.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView19.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -509,7 +519,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView20.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView20.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -517,7 +527,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView21.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView21.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -525,7 +535,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView22.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView22.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -533,7 +543,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView23.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView23.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -541,7 +551,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView24.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView24.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -549,7 +559,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView25.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView25.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -557,7 +567,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView26.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView26.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -565,7 +575,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView27.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView27.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -573,7 +583,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView28.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView28.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -581,7 +591,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView29.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView29.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -589,7 +599,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView30.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView30.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -597,7 +607,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView31.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView31.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -605,7 +615,7 @@ Partial Public Class Form3
                 i = 0
                 For Each data2 In GenBunrui
                     If hinmoku(3) = data2 Then
-                        TreeView32.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
+                        !TreeView32.Nodes(i).Nodes.Add(hinmoku(1) & "," & hinmoku(2))
                     End If
                     i = i + 1
                 Next
@@ -615,7 +625,7 @@ Partial Public Class Form3
 
             ' This is set only after every list is filled, so it is the text the box shows when
             ' the screen opens.
-            ComboBox28.Text = "個別に入力"
+            !ComboBox28.Text = "個別に入力"
 
         Catch ex As Exception
             ' Errors outside the file reading are shown here, for example from the tree and list
@@ -628,6 +638,7 @@ Partial Public Class Form3
 
         End Try
 
+        End With
     End Sub
 
-End Class
+End Module

@@ -13,11 +13,12 @@ Partial Public Class Form3
 
         Try
 
-            ' The label follows Config1 on every click, even when validation stops further down.
+            ' The price caption Label35 follows Config1 on every click, even when validation stops
+            ' further down.
             If Config1 = "税抜き" Then
-                Label11.Text = "(税抜き)"
+                Label35.Text = "(税抜き)"
             Else
-                Label11.Text = "(税込み)"
+                Label35.Text = "(税込み)"
             End If
 
             ' Name and category are the only required text fields; an empty name or category stops

@@ -58,7 +58,7 @@ Partial Public Class Form3
     ''' not close the pickers. Every field below is used without a Nothing check. If one is
     ''' unassigned, a NullReferenceException stops the sweep and every later tree stays visible.
     ''' </summary>
-    Private Sub Form3_Click(sender As Object, e As EventArgs)
+    Private Sub Form3_Click(sender As Object, e As EventArgs) Handles Me.Click
         ' Collapsing before hiding means each picker reopens with only its top-level nodes shown,
         ' not in the state the user left it. Hiding alone would leave expanded branches open.
         TreeView1.CollapseAll()

@@ -383,7 +383,7 @@ Partial Public Class Form7
     ''' Collapsing as well as hiding means each of the 32 trees starts fully collapsed the next time
     ''' it is made visible.
     ''' </summary>
-    Private Sub Form7_Click(sender As Object, e As EventArgs)
+    Private Sub Form7_Click(sender As Object, e As EventArgs) Handles Me.Click
         TreeView1.CollapseAll()
         TreeView1.Visible = False
         TreeView2.CollapseAll()
@@ -458,7 +458,7 @@ Partial Public Class Form7
     ''' "45" gives 個別に入力. Setting the combo here rewrites no weights, because copying happens only
     ''' in the TextChanged handlers.
     ''' </summary>
-    Private Sub Form7_Shown(sender As Object, e As EventArgs)
+    Private Sub Form7_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         If TextBox20.Text = "" Then
             ComboBox28.Text = "分割重量で統一"
@@ -495,10 +495,105 @@ Partial Public Class Form7
     ''' Both radio buttons are taken out of the tab order so Tab skips them. They can still be
     ''' clicked.
     ''' </summary>
-    Private Sub Form7_Load(sender As Object, e As EventArgs)
+    Private Sub Form7_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         RadioButton1.TabStop = False
         RadioButton2.TabStop = False
+        SeihinForm_Load(Me)
+        SeihinData_Show()
+    End Sub
 
+    ''' <summary>
+    ''' Fills the fields from the ItemsData.csv line whose ID is in TextBox21. ComboBox28 is still
+    ''' 個別に入力 here, so its TextChanged handlers leave the rows alone; Form7_Shown then chooses.
+    ''' Fields 17 and 20 to 26 are not loaded, since the save recomputes or blanks them.
+    ''' </summary>
+    Private Sub SeihinData_Show()
+        Dim d As String() = Nothing
+        Try
+            If My.Computer.FileSystem.FileExists(File2) Then
+                FileOpen(1, File2, OpenMode.Input)
+                Do Until EOF(1)
+                    Dim s As String() = Split(LineInput(1), ",")
+                    If s(0) = TextBox21.Text Then
+                        d = s
+                    End If
+                Loop
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        Finally
+            FileClose(1)
+        End Try
+        If d Is Nothing Then
+            Exit Sub
+        End If
+
+        TextBox1.Text = d(1)
+        TextBox2.Text = d(2)
+        TextBox3.Text = Replace(d(3), "<br>", vbCrLf)
+        TextBox4.Text = Replace(d(4), "<br>", vbCrLf)
+        TextBox20.Text = d(6)
+        TextBox26.Text = d(11)
+        TextBox55.Text = Replace(d(14), "<br>", vbCrLf)
+        TextBox56.Text = Replace(d(15), "<br>", vbCrLf)
+        TextBox57.Text = d(16)
+        Dim Hyouji() As String = Split(d(19), "<>")
+        For i As Integer = 0 To Math.Min(6, Hyouji.Length - 1)
+            Controls("TextBox" & (58 + i)).Text = Replace(Hyouji(i), "<br>", vbCrLf)
+        Next
+
+        ' Dough slot k: ComboBox(k+1) and TextBox(k+5) up to k = 14, then ComboBox15_1 to 15_5 and
+        ' TextBox19_1 to 19_5; HaigoKind(k+1) throughout.
+        Dim k As Integer = 0
+        If d(5) <> "" Then
+            For Each h As String In Split(d(5), "<>")
+                Dim v() As String = Split(h, "#")
+                Controls(If(k < 15, "ComboBox" & (k + 1), "ComboBox15_" & (k - 14))).Text = v(0) & "," & v(1) & If(v(0).Contains(JikaGenNameIni), JikaAddWord, "")
+                Controls(If(k < 15, "TextBox" & (k + 5), "TextBox19_" & (k - 14))).Text = v(2)
+                Controls("HaigoKind" & (k + 1)).Text = v(3)
+                k = k + 1
+            Next
+        End If
+        ' Filling slot k: ComboBox(16+k), grams in TextBox(27+2k), dough grams in TextBox(28+2k).
+        k = 0
+        If d(10) <> "" Then
+            For Each h As String In Split(d(10), "<>")
+                Dim v() As String = Split(h, "#")
+                Controls("ComboBox" & (16 + k)).Text = v(0) & "," & v(1) & If(v(0).Contains(JikaGenNameIni), JikaAddWord, "")
+                Controls("TextBox" & (27 + 2 * k)).Text = v(2)
+                Controls("TextBox" & (28 + 2 * k)).Text = v(3)
+                k = k + 1
+            Next
+        End If
+
+        If d(12) = "g" Then
+            RadioButton2.Checked = True
+        Else
+            RadioButton1.Checked = True
+        End If
+        ComboBox29.Text = d(13)
+        If d(18) = "0.1" Then
+            ComboBox30.Text = "10%"
+        ElseIf d(18) = "0.08" Then
+            ComboBox30.Text = "8%"
+        Else
+            ComboBox30.Text = ""
+        End If
+
+        ' The stored image is read into memory, so the file stays free to be replaced or deleted.
+        Dim ImagePath As String = Dir & "\ItemsImage\" & d(0) & d(9)
+        If d(9) <> "" AndAlso My.Computer.FileSystem.FileExists(ImagePath) Then
+            PictureBox1.Image = Image.FromStream(New System.IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(ImagePath)))
+            TextBox51.Text = d(7)
+            TextBox52.Text = d(8)
+            TextBox53.Text = d(9)
+            TextBox54.Text = ImagePath
+        End If
+        TextBox22.Text = ""
+        TextBox23.Text = ""
+        TextBox24.Text = ""
+        TextBox25.Text = ""
     End Sub
 
 

@@ -35,6 +35,7 @@ Partial Module Module1
     Public File5 As String = Dir & "\IngDataIchiran.htm"
     Public PreFile6 As String = PreDir & "\JikaIngData.csv"
     Public File6 As String = Dir & "\JikaIngData.csv"
+    Public File12 As String = Dir & "\PkgData.csv"
     Public File7 As String = Dir & "\JikaIngData.htm"
     Public File8 As String = Dir & "\JikaIngDataIchiran.htm"
     Public File9 As String = Dir & "\ItemsDataIchiran.htm"
@@ -97,8 +98,10 @@ Partial Module Module1
                                         "あんこ類", "冷凍食品", "冷凍生地", "改良剤", "水", "その他"}
     Public ItemBunrui() As String = {"食パン類", "ハード系", "菓子パン類", "デニッシュ類", "クロワッサン類", "テーブルロール類",
         "焼き込み調理パン類", "調理パン類", "サンドイッチ類", "ドーナツ類", "焼き菓子類", "折り込み系", "季節商品類", "その他"}
+    Public PkgBunrui() As String = {"袋類", "箱類", "容器・トレー類", "シール・ラベル類", "リボン・タイ類", "その他"}
 
     Public JikaAddWord As String = "[自家製]"
+    Public HouAddWord As String = "[包材等]"
 
     Public DataCode_Gen As String = "(原材料)"
     Public DataCode_JikaGen As String = "(自家製原材料)"
@@ -108,10 +111,15 @@ Partial Module Module1
     Public JikaGenName As String = "自家製原材料"
     Public SeihinName As String = "製品"
     Public JikaGenNameIni As String = "J"
+    Public HouNameIni As String = "H"
 
     Public ItemJuryoEveryWhere As Decimal = 0
 
     Public StrBuff As String
+    Public StrBuff2, PreStrBuff As String
+    Public Haigo, Haigo2, PERORG As String
+    Public ID2 As String
+    Public GGG, Atta As String
     Public IngStrBuff As String
     Public P, P2, C, F, SS, EN, TP, TK, Y1, Y2, Y3 As Decimal
     Public Genka1, Dai2Genka1, ShowGenka1, ShowDai2Genka1 As Decimal

@@ -574,6 +574,48 @@ LoopO:
         TextBox10.Text = ""
     End Sub
 
+    ''' <summary>
+    ''' Fills the fields from the File12 line whose key is in TextBox11. The stored image is read
+    ''' into memory, so the file stays free to be replaced or deleted.
+    ''' </summary>
     Private Sub Form27_Load(sender As Object, e As EventArgs) Handles Me.Load
+        For Each s As String In PkgBunrui
+            ComboBox1.Items.Add(s)
+        Next
+        Label49.Text = "(" & Config1 & ")"
+        If My.Computer.FileSystem.FileExists(File12) = True Then
+            Try
+                FileOpen(1, File12, OpenMode.Input)
+                Do Until EOF(1)
+                    Dim K As String() = Split(LineInput(1), ",")
+                    If K(0) = TextBox11.Text Then
+                        TextBox1.Text = K(1)
+                        TextBox2.Text = K(2)
+                        TextBox4.Text = K(3)
+                        TextBox5.Text = K(4)
+                        TextBox6.Text = K(5)
+                        TextBox3.Text = Replace(K(6), "<br>", vbCrLf)
+                        ComboBox1.Text = K(7)
+                        ComboBox2.Text = If(K(12) = "0.1", "10%", "8%")
+                        Dim ImagePath As String = Dir & "\PkgImage\" & K(0) & K(10)
+                        If K(10) <> "" AndAlso My.Computer.FileSystem.FileExists(ImagePath) Then
+                            PictureBox1.Image = Image.FromStream(New MemoryStream(My.Computer.FileSystem.ReadAllBytes(ImagePath)))
+                            TextBox12.Text = K(8)
+                            TextBox13.Text = K(9)
+                            TextBox14.Text = K(10)
+                            TextBox15.Text = ImagePath
+                        End If
+                    End If
+                Loop
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            Finally
+                FileClose(1)
+            End Try
+        End If
+        TextBox7.Text = ""
+        TextBox8.Text = ""
+        TextBox9.Text = ""
+        TextBox10.Text = ""
     End Sub
 End Class
