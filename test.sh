@@ -3,6 +3,8 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/tests.vbproj -v q -nologo
+# The food-database tests need the stand-in of the vendor's server (root: port 443, /etc/hosts).
+stubs/start.sh
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 export MONO_IOMAP=all LANG=ja_JP.SJIS HOME="$(mktemp -d)"
 cd tests/bin/Debug/net48

@@ -61,6 +61,7 @@ Partial Module Module1
                         StrBuff = LineInput(1)
                         Dim BuffArray1() As String = Split(StrBuff, ",")
                         IngCheck = 0
+                        IngCheck2 = 0
                         ' Field 5 holds references separated by "<>", each written as "x#y". Both
                         ' parts must match fields 0 and 1 of a material line.
                         If BuffArray1(5) <> "" Then
@@ -408,6 +409,8 @@ Partial Module Module1
                 End Try
             End If
 
+
+            Form17.ListBox1.Items.Clear()
 
             For Each i In Form1.ListBox4.Items
                 ' Index 1 and 2 give "field0,field1", where field 1 carries the JikaAddWord and
