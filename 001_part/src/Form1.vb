@@ -63,7 +63,7 @@ Public Class Form1
                 "予備項目1", StShowYobi11, StShowYobi12, StShowYobi122,
                 "予備項目2", StShowYobi21, StShowYobi22, StShowYobi222,
                 "予備項目3", StShowYobi31, StShowYobi32, StShowYobi322}
-            Dim Page As String = "<html><head><meta http-equiv=""Content-Type"" content=""text/html; charset=shift_jis"">" & css & "</head><body>" &
+            Dim Page As String = "<html><head><meta http-equiv=""Content-Type"" content=""text/html; charset=utf-8"">" & css & "</head><body>" &
                 "<h2>" & Split(DataRow, ",")(1) & "</h2>" &
                 "<h3>生地</h3><table border=1 width=100%>" & HaigoShow & "</table>" &
                 "<h3>フィリング</h3><table border=1 width=100%>" & Haigo2Show & "</table>" &
@@ -72,9 +72,7 @@ Public Class Form1
                 Page &= "<TR><TD>" & Rows(i) & "</TD><TD>" & Rows(i + 1) & "</TD><TD>" & Rows(i + 2) & "</TD><TD>" & Rows(i + 3) & "</TD></TR>"
             Next
             Page &= "</table></body></html>"
-            FileOpen(8, File4, OpenMode.Output)
-            Print(8, Page)
-            FileClose(8)
+            System.IO.File.WriteAllText(File4, Page, System.Text.Encoding.UTF8)
             WebBrowser1.Navigate(File4)
         Catch ex As Exception
             MsgBox(ex.Message)
