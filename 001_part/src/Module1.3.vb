@@ -186,8 +186,8 @@ Partial Module Module1
         ' The whole ingredient file is kept in strGenList for the tax-rate labels and the
         ' sub-entry lookup. The matching loops below read the same file again, line by line.
         If My.Computer.FileSystem.FileExists(File) Then
-            ' Both data files are read as Shift_JIS.
-            Dim r As New System.IO.StreamReader(File, System.Text.Encoding.GetEncoding("shift_jis"))
+            ' Both data files are read in the encoding that FileOpen wrote them in.
+            Dim r As New System.IO.StreamReader(File, FileIOEncoding)
             StrBuff = r.ReadToEnd
             r.Close()
         End If
@@ -198,7 +198,7 @@ Partial Module Module1
         Dim StrBuff6 As String
         StrBuff6 = ""
         If My.Computer.FileSystem.FileExists(File6) Then
-            Dim r6 As New System.IO.StreamReader(File6, System.Text.Encoding.GetEncoding("shift_jis"))
+            Dim r6 As New System.IO.StreamReader(File6, FileIOEncoding)
             StrBuff6 = r6.ReadToEnd
             r6.Close()
         End If

@@ -100,6 +100,12 @@ Partial Module Module1
         "焼き込み調理パン類", "調理パン類", "サンドイッチ類", "ドーナツ類", "焼き菓子類", "折り込み系", "季節商品類", "その他"}
     Public PkgBunrui() As String = {"袋類", "箱類", "容器・トレー類", "シール・ラベル類", "リボン・タイ類", "その他"}
 
+    ''' <summary>
+    ''' The encoding of FileOpen, LineInput and PrintLine: Shift_JIS (the ANSI code page) on Windows,
+    ''' UTF-8 under Mono, whose Microsoft.VisualBasic reads and writes UTF-8 whatever the locale.
+    ''' </summary>
+    Public FileIOEncoding As System.Text.Encoding = If(Type.GetType("Mono.Runtime") Is Nothing, System.Text.Encoding.GetEncoding("shift_jis"), New System.Text.UTF8Encoding(False))
+
     Public JikaAddWord As String = "[自家製]"
     Public HouAddWord As String = "[包材等]"
 
