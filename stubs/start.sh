@@ -14,6 +14,12 @@ if [ ! -f "$work/server.pfx" ]; then
   openssl pkcs12 -export -in "$work/server.crt" -inkey "$work/server.key" -out "$work/server.pfx" \
     -passout pass: -keypbe PBE-SHA1-3DES -certpbe PBE-SHA1-3DES -macalg sha1
 fi
+# A certificate left trusted by an earlier run would shadow this one: drop it first.
+for f in "$HOME"/.config/.mono/certs/Trust/*.cer /usr/share/.mono/certs/Trust/*.cer; do
+  if [ -w "$f" ] && openssl x509 -inform der -in "$f" -noout -subject 2> /dev/null | grep -q 'CN *= *www.apps-vendor.example'; then
+    rm -f "$f"
+  fi
+done
 cert-sync --quiet --user "$work/server.crt"
 # The machine store too, so that a run with another HOME (the tests') trusts it.
 [ "$(id -u)" != 0 ] || cert-sync --quiet "$work/server.crt"
