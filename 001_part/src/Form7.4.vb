@@ -493,7 +493,7 @@ Partial Public Class Form7
 
     ''' <summary>
     ''' Both radio buttons are taken out of the tab order so Tab skips them. They can still be
-    ''' clicked.
+    ''' clicked. The lists are filled as Form3's are, then the fields from the chosen product.
     ''' </summary>
     Private Sub Form7_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         RadioButton1.TabStop = False
