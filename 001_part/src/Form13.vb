@@ -4,24 +4,7 @@
 ''' </summary>
 Public Class Form13
     Private Sub Form13_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        For Each Combo As ComboBox In {ComboBox1, ComboBox2, ComboBox3, ComboBox4, ComboBox5, ComboBox6, ComboBox7, ComboBox8, ComboBox9, ComboBox10, ComboBox11, ComboBox12, ComboBox13, ComboBox14, ComboBox15}
-            Combo.Items.Add("")
-        Next
-        Try
-            If My.Computer.FileSystem.FileExists(File) Then
-                FileOpen(1, File, OpenMode.Input)
-                Do Until EOF(1)
-                    Dim data = Split(LineInput(1), ",")
-                    For Each Combo As ComboBox In {ComboBox1, ComboBox2, ComboBox3, ComboBox4, ComboBox5, ComboBox6, ComboBox7, ComboBox8, ComboBox9, ComboBox10, ComboBox11, ComboBox12, ComboBox13, ComboBox14, ComboBox15}
-                        Combo.Items.Add(data(0) & "," & data(1))
-                    Next
-                Loop
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        Finally
-            FileClose(1)
-        End Try
+        GenzairyoCombo_Load(ComboBox1, ComboBox2, ComboBox3, ComboBox4, ComboBox5, ComboBox6, ComboBox7, ComboBox8, ComboBox9, ComboBox10, ComboBox11, ComboBox12, ComboBox13, ComboBox14, ComboBox15)
     End Sub
 
     Private Sub Button_Click(sender As Object, e As EventArgs) Handles Button1.Click, Button2.Click, Button3.Click, Button4.Click, Button5.Click, Button6.Click, Button7.Click, Button8.Click, Button9.Click, Button10.Click, Button11.Click, Button12.Click, Button13.Click, Button14.Click, Button15.Click

@@ -24,6 +24,31 @@ Partial Module Module1
     End Sub
 
     ''' <summary>
+    ''' Fills the ingredient combos of a home-made ingredient (Form12, Form13) with "" and every raw
+    ''' ingredient as "code,name": home-made recipes take raw ingredients only.
+    ''' </summary>
+    Public Sub GenzairyoCombo_Load(ParamArray Combos() As ComboBox)
+        For Each Combo As ComboBox In Combos
+            Combo.Items.Add("")
+        Next
+        Try
+            If My.Computer.FileSystem.FileExists(File) Then
+                FileOpen(1, File, OpenMode.Input)
+                Do Until EOF(1)
+                    Dim data = Split(LineInput(1), ",")
+                    For Each Combo As ComboBox In Combos
+                        Combo.Items.Add(data(0) & "," & data(1))
+                    Next
+                Loop
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            FileClose(1)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Deletes the packaging record whose key is Id from File12, as GenSakujo does for File. Kept
     ''' records are rewritten as fields 0 to 19 plus the 削除厳禁 marker.
     ''' </summary>
