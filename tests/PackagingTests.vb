@@ -76,4 +76,14 @@ Public Class PackagingTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub APictureOpenElsewhereCanBeChosen()
+        Run(Sub()
+                OpenFirst()
+                PickHeldPicture(Forms.Form27.OpenFileDialog1)
+                Assert.Equal(4, Forms.Form27.PictureBox1.Image.Width)
+                Assert.Equal(".png", Forms.Form27.TextBox9.Text)
+            End Sub)
+    End Sub
+
 End Class

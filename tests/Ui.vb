@@ -94,4 +94,19 @@ Friend Module Ui
         Forms.Form1.Show()
         Pump()
     End Sub
+
+    ''' <summary>
+    ''' Confirms a 4 by 3 picture in the dialog while another reader holds the file open for reading
+    ''' only, as a viewer would.
+    ''' </summary>
+    Public Sub PickHeldPicture(Dialog As OpenFileDialog)
+        Dim Picture As String = IO.Path.Combine(IO.Path.GetTempPath(), "picture.png")
+        Using B As New Drawing.Bitmap(4, 3)
+            B.Save(Picture)
+        End Using
+        Using Held As New IO.FileStream(Picture, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+            Dialog.FileName = Picture
+            GetType(FileDialog).GetMethod("OnFileOk", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog, {New ComponentModel.CancelEventArgs()})
+        End Using
+    End Sub
 End Module

@@ -264,9 +264,9 @@ BB:
         Try
 
 
-            Dim fs As New System.IO.FileStream(OpenFileDialog1.FileName, System.IO.FileMode.Open)
+            Dim fs As New System.IO.FileStream(OpenFileDialog1.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Try
-                PictureBox1.Image = System.Drawing.Image.FromStream(fs)
+                PictureBox1.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(New System.IO.BinaryReader(fs).ReadBytes(CInt(fs.Length))))
             Catch ex As Exception
                 MsgBox(ex.Message)
                 Exit Sub

@@ -7,11 +7,11 @@ Public Class Form27
 
     Private Sub OpenFileDialog1_FileOk(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
         Try
-            Dim FS As New FileStream(OpenFileDialog1.FileName, FileMode.Open)
+            Dim FS As New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read)
             Try
                 ' Exit Sub in the Catch still runs Finally, so the stream is closed. The hidden
                 ' fields keep their earlier values when the file is not an image.
-                PictureBox1.Image = Image.FromStream(FS)
+                PictureBox1.Image = Image.FromStream(New MemoryStream(New BinaryReader(FS).ReadBytes(CInt(FS.Length))))
             Catch ex As Exception
                 MsgBox(ex.Message)
                 Exit Sub
