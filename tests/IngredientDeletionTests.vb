@@ -51,7 +51,8 @@ Public Class IngredientDeletionTests
 
     ''' <summary>
     ''' Butter is gone. A product is shown first whose home-made ingredient uses it, so a count
-    ''' left by that calculation must not flag the product that uses flour only.
+    ''' left by that calculation must not flag the product that uses flour only. The home-made
+    ''' check, run twice, lists its find once.
     ''' </summary>
     <Fact>
     Public Sub ChecksListExactlyWhatUsesADeletedIngredient()
@@ -64,8 +65,10 @@ Public Class IngredientDeletionTests
                 Forms.Form1.ListBox1.SelectedItem = "3,クリームパン"
                 Forms.Form1.ToolStripMenuItem7.PerformClick()
                 Assert.Equal({"2,バターパン▼"}, Forms.Form16.ListBox1.Items.Cast(Of String))
-                Forms.Form1.ToolStripMenuItem11.PerformClick()
-                Assert.Equal({"J1,カスタード[自家製]▼"}, Forms.Form17.ListBox1.Items.Cast(Of String))
+                For Each Check In {1, 2}
+                    Forms.Form1.ToolStripMenuItem11.PerformClick()
+                    Assert.Equal({"J1,カスタード[自家製]▼"}, Forms.Form17.ListBox1.Items.Cast(Of String))
+                Next
                 Assert.Equal(3, Forms.Form1.ListBox1.Items.Count)
             End Sub)
     End Sub

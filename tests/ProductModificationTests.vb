@@ -72,4 +72,35 @@ Public Class ProductModificationTests
             End Sub)
     End Sub
 
+    ''' <summary>Both buttons stop on an empty dough recipe and leave the notes as typed.</summary>
+    <Fact>
+    Public Sub AnEmptyRecipeKeepsTheNotesLineBreaks()
+        Run(Sub()
+                OpenRoll()
+                With Forms.Form7
+                    .TextBox3.Text = "一行目" & vbCrLf & "二行目"
+                    .ComboBox1.SelectedItem = ""
+                    .ComboBox2.SelectedItem = ""
+                    .TextBox5.Text = ""
+                    .TextBox6.Text = ""
+                    For Each Button In { .Button1, .Button38}
+                        Button.PerformClick()
+                        Assert.StartsWith("配合(生地)の材料がひとつも入力されていません。", Messages.Last())
+                        Assert.Equal("一行目" & vbCrLf & "二行目", .TextBox3.Text)
+                    Next
+                End With
+                Assert.Equal({Roll, Bread}, Lines(File2))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub APictureOpenElsewhereCanBeChosen()
+        Run(Sub()
+                OpenRoll()
+                PickHeldPicture(Forms.Form7.OpenFileDialog1)
+                Assert.Equal(4, Forms.Form7.PictureBox1.Image.Width)
+                Assert.Equal("3", Forms.Form7.TextBox23.Text)
+            End Sub)
+    End Sub
+
 End Class

@@ -62,4 +62,20 @@ Public Class ProductRegistrationTests
             End Sub)
     End Sub
 
+    ''' <summary>An empty setting counts as 税抜き; a setting changed on disk shows on the next opening.</summary>
+    <Fact>
+    Public Sub ThePriceCaptionFollowsTheTaxSetting()
+        Run(Sub()
+                Reset(",,,,,,,,,,")
+                Forms.Form1.Show()
+                Forms.Form1.ToolStripMenuItem4.PerformClick()
+                Forms.Form3.Button1.PerformClick()
+                Assert.Equal("(税抜き)", Forms.Form3.Label35.Text)
+                Forms.Form3.Close()
+                Put(ConfigFile, "税込み,,,,,,,,,,")
+                Forms.Form1.ToolStripMenuItem4.PerformClick()
+                Assert.Equal("(税込み)", Forms.Form3.Label35.Text)
+            End Sub)
+    End Sub
+
 End Class

@@ -25,6 +25,8 @@ Partial Module Module1
             !RadioButton1.TabStop = False
             !RadioButton2.TabStop = False
 
+            ConfigData_Read()
+
             '税込み税抜き表示
             If Config1 = "税抜き" Or Config1 = "" Then
                 ' An empty Config1 counts as tax-excluded, so the label shows 税抜き unless another
@@ -33,10 +35,6 @@ Partial Module Module1
             Else
                 !Label35.Text = "(税込み)"
             End If
-
-            ' Config1 is tested above, before this call, so the label shows the value Config1 held
-            ' before ConfigData_Read ran.
-            ConfigData_Read()
 
             Dim CostList() As String
             CostList = Split(Config4, "<>")

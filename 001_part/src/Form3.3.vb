@@ -15,7 +15,7 @@ Partial Public Class Form3
 
             ' The price caption Label35 follows Config1 on every click, even when validation stops
             ' further down.
-            If Config1 = "税抜き" Then
+            If Config1 = "税抜き" Or Config1 = "" Then
                 Label35.Text = "(税抜き)"
             Else
                 Label35.Text = "(税込み)"
@@ -1053,6 +1053,14 @@ Partial Public Class Form3
             End If
 
 
+            ' An empty Haigo is how "no main ingredient at all" is detected, which is why this
+            ' check comes after the string is built.
+            If Haigo = "" Then
+                MsgBox("配合(生地)の材料がひとつも入力されていません。" & vbCrLf & vbCrLf & _
+                       "配合(生地)の材料は、ひとつ以上入力されていないと、製品の登録はできません。配合(フィリング等)は、" & _
+                       "ひとつも入力されていなくても製品を登録できます", MsgBoxStyle.OkOnly, "お知らせ")
+                Exit Sub
+            End If
             ' Multiline texts are stored with "<br>" in place of CRLF so that the record stays on
             ' one line. The boxes are switched back after the write, and TextBox54–59 are handled
             ' the same way further down.
@@ -1064,14 +1072,6 @@ Partial Public Class Form3
 
 
 
-            ' An empty Haigo is how "no main ingredient at all" is detected, which is why this
-            ' check comes after the string is built.
-            If Haigo = "" Then
-                MsgBox("配合(生地)の材料がひとつも入力されていません。" & vbCrLf & vbCrLf & _
-                       "配合(生地)の材料は、ひとつ以上入力されていないと、製品の登録はできません。配合(フィリング等)は、" & _
-                       "ひとつも入力されていなくても製品を登録できます", MsgBoxStyle.OkOnly, "お知らせ")
-                Exit Sub
-            End If
             ' When row 1 is empty, the string begins with the "<>" of a later row. Removing it
             ' keeps the first entry from being empty.
             If Haigo <> "" AndAlso Haigo.Substring(0, 2) = "<>" Then

@@ -18,10 +18,10 @@ Partial Public Class Form3
         Try
             ' FileMode.Open throws when the file is missing or cannot be opened. The outer Catch
             ' then shows the message, and the form is left unchanged.
-            Dim myFileStream As New FileStream(OpenFileDialog1.FileName, System.IO.FileMode.Open)
+            Dim myFileStream As New FileStream(OpenFileDialog1.FileName, System.IO.FileMode.Open, FileAccess.Read)
             'PictureBox1に表示する。
             Try
-                PictureBox1.Image = Image.FromStream(myFileStream)
+                PictureBox1.Image = Image.FromStream(New MemoryStream(New BinaryReader(myFileStream).ReadBytes(CInt(myFileStream.Length))))
             Catch ex As Exception
                 MsgBox(ex.Message)
                 ' A file that is not a readable image stops here. The Finally still closes the

@@ -33,7 +33,7 @@ Public Class Form6
                     ' Index c - 1 matches Form1's list only while it keeps the order copied when
                     ' this form was shown.
                     Form1.ListBox1.SetSelected(c - 1, False)  ' リストボックスのカーソルをリセット
-                    Form1.ListBox1.SelectedItem = s
+                    Form1.ListBox1.SelectedIndex = c - 1
                     If MsgBox("[" & s & "]" & "が見つかりました。次を検索しますか？", MsgBoxStyle.YesNo, "検索結果") = MsgBoxResult.Yes Then
 
                         ' Yes on the last item reports not found here and exits, since no later

@@ -31,14 +31,14 @@ Partial Public Class Form7
             ' Opening the file can fail, for example when it is missing or held by another
             ' program. That failure goes to the outer Catch before anything on the form has
             ' changed.
-            Dim da As New IO.FileStream(OpenFileDialog1.FileName, IO.FileMode.Open)
+            Dim da As New IO.FileStream(OpenFileDialog1.FileName, IO.FileMode.Open, IO.FileAccess.Read)
             Dim img_size_w As Double
             Dim img_size_h As Double
             Dim imgext As String
 
             Try
                 ' ローカルファイル表示でいけました。if documnet.tyep pic then /datapic/filename.gif と思い込み、いく日もかかっちゃいました。
-                PictureBox1.Image = System.Drawing.Bitmap.FromStream(da)
+                PictureBox1.Image = System.Drawing.Bitmap.FromStream(New IO.MemoryStream(New IO.BinaryReader(da).ReadBytes(CInt(da.Length))))
 
             Catch ex As Exception
                 ' A file that opens but cannot be read as an image ends here. The message is

@@ -13,7 +13,7 @@ Partial Public Class Form7
         Try
             ' The label follows Config1 on every click, before any check, so it is updated even
             ' when registration stops.
-            If Config1 = "税抜き" Then
+            If Config1 = "税抜き" Or Config1 = "" Then
                 Label35.Text = "(税抜き)"
             Else
                 Label35.Text = "(税込み)"
@@ -1199,6 +1199,12 @@ Partial Public Class Form7
                 Haigo = Haigo & "<>" & Aa(0) & "#" & Aa(1) & "#" & TextBox19_5.Text & "#" & HaigoKind20.Text & "#" & "#" & "#" & "#" & "#"
             End If
 
+            ' At least one main-recipe row is required. The filling rows are optional, and Haigo2
+            ' may stay empty.
+            If Haigo = "" Then
+                MsgBox("配合(生地)の材料がひとつも入力されていません。" & vbCrLf & vbCrLf & "配合(生地)の材料は、ひとつ以上入力されていないと、製品の登録はできません。配合(フィリング等)は、ひとつも入力されていなくても製品を登録できます", MsgBoxStyle.OkOnly, "お知らせ")
+                Exit Sub
+            End If
             ' Line breaks become the text <br> so the record stays on one physical line; the ID
             ' scan above reads the file line by line and depends on that. The boxes are switched
             ' back after the record is written.
@@ -1208,12 +1214,6 @@ Partial Public Class Form7
             TextBox56.Text = Replace(TextBox56.Text, vbCrLf, "<br>")
 
 
-            ' At least one main-recipe row is required. The filling rows are optional, and Haigo2
-            ' may stay empty.
-            If Haigo = "" Then
-                MsgBox("配合(生地)の材料がひとつも入力されていません。" & vbCrLf & vbCrLf & "配合(生地)の材料は、ひとつ以上入力されていないと、製品の登録はできません。配合(フィリング等)は、ひとつも入力されていなくても製品を登録できます", MsgBoxStyle.OkOnly, "お知らせ")
-                Exit Sub
-            End If
 
             ' If the first row was blank but a later one was filled, Haigo starts with that later
             ' row's separator. The separator is removed so the list starts with an entry. Example:

@@ -1022,13 +1022,6 @@ Partial Public Class Form7
                 Haigo = Haigo & "<>" & todatav(0) & "#" & todatav(1) & "#" & TextBox19_5.Text & "#" & HaigoKind20.Text & "#" & "" & "#" & "" & "#" & "" & "#" & "" & "#"
             End If
 
-            ' LineInput reads one line per record, so line breaks in multi-line text are stored as
-            ' "<br>". The form text is turned back after the read loop. The inserted "<br>" holds
-            ' no "<>" pair, so it cannot be taken for a row separator.
-            TextBox3.Text = Replace(TextBox3.Text, vbCrLf, "<br>", , , CompareMethod.Binary)
-            TextBox4.Text = Replace(TextBox4.Text, vbCrLf, "<br>", , , CompareMethod.Binary)
-            TextBox55.Text = Replace(TextBox55.Text, vbCrLf, "<br>", , , CompareMethod.Binary)
-            TextBox56.Text = Replace(TextBox56.Text, vbCrLf, "<br>", , , CompareMethod.Binary)
             ' Only the recipe rows are required. The filling rows may all be empty, which leaves
             ' Haigo2 empty.
             If Haigo = "" Then
@@ -1037,6 +1030,13 @@ Partial Public Class Form7
                        "配合(フィリング等)は、ひとつも入力されていなくても製品を登録できます", , "お知らせ")
                 Exit Sub
             End If
+            ' LineInput reads one line per record, so line breaks in multi-line text are stored as
+            ' "<br>". The form text is turned back after the read loop. The inserted "<br>" holds
+            ' no "<>" pair, so it cannot be taken for a row separator.
+            TextBox3.Text = Replace(TextBox3.Text, vbCrLf, "<br>", , , CompareMethod.Binary)
+            TextBox4.Text = Replace(TextBox4.Text, vbCrLf, "<br>", , , CompareMethod.Binary)
+            TextBox55.Text = Replace(TextBox55.Text, vbCrLf, "<br>", , , CompareMethod.Binary)
+            TextBox56.Text = Replace(TextBox56.Text, vbCrLf, "<br>", , , CompareMethod.Binary)
             ' When ComboBox1 is empty, the first row written starts with "<>". Removing that
             ' prefix keeps the list from beginning with an empty row. For example, with only rows
             ' 2 and 3 filled, "<>A#…<>B#…" becomes "A#…<>B#…".

@@ -26,10 +26,9 @@ Public Class Form8
                 str_word2 = ""
                 If InStr(str_word1, TextBox1.Text) > 0 Then
                     str_word2 = "yes"
-                    ' Indices line up only because ListBox1 is copied from Form1.ListBox2. With
-                    ' duplicate names, SelectedItem picks the first equal entry.
+                    ' Indices line up only because ListBox1 is copied from Form1.ListBox2.
                     Form1.ListBox2.SetSelected(listbox_count_result - 1, False)
-                    Form1.ListBox2.SelectedItem = str_word1
+                    Form1.ListBox2.SelectedIndex = listbox_count_result - 1
 
                     If MsgBox("[" & str_word1 & "]が見つかりました。次を検索しますか？", vbYesNo, "検索結果") = vbYes Then
                         If listbox_count = listbox_count_result Then

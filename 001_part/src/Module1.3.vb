@@ -230,17 +230,17 @@ Partial Module Module1
             anozenka = " (税込み)"
             anozenka2 = " (税抜き)"
         End If
+        ' ListBox7 gets the dough rows in the order they are found, and ListBox8 the same rows
+        ' sorted with per-portion grams. ListBox9 and ListBox10 do the same for fillings.
+        Form1.ListBox7.Items.Clear()
+        Form1.ListBox8.Items.Clear()
+        Form1.ListBox9.Items.Clear()
+        Form1.ListBox10.Items.Clear()
         If strSplitA(5) <> "" Then
             ' Dough entries are separated by "<>".
             Dim strhhaile() As String = Split(strSplitA(5), "<>")
 
             IncaseDelledButSomething = 0
-            ' ListBox7 gets the dough rows in the order they are found, and ListBox8 the same rows
-            ' sorted with per-portion grams. ListBox9 and ListBox10 do the same for fillings.
-            Form1.ListBox7.Items.Clear()
-            Form1.ListBox8.Items.Clear()
-            Form1.ListBox9.Items.Clear()
-            Form1.ListBox10.Items.Clear()
             For Each strhhaileVar As String In strhhaile
 
                 Dim ThoseStrB As String
@@ -267,7 +267,7 @@ Partial Module Module1
 
                                 ' An entry matches only on both code and name. An ingredient
                                 ' renamed in the file no longer matches and is treated as deleted.
-                                If strSplit(0) = STrChie(0) And strSplit(1) = STrChie(1) Then
+                                If strSplit(0) = STrChie(0) AndAlso strSplit(1) = STrChie(1) Then
 
 
                                     Dim Genka11 As Decimal
@@ -557,7 +557,7 @@ Partial Module Module1
                             strSplit = Split(IngStrBuff, ",")
                             Try
 
-                                If strSplit(0) = STrChie(0) And strSplit(1) = STrChie(1) Then
+                                If strSplit(0) = STrChie(0) AndAlso strSplit(1) = STrChie(1) Then
 
 
                                     Dim Genka11 As Decimal
@@ -922,7 +922,7 @@ Partial Module Module1
                                             shushiHHHaile = shushiHHHaile & "<TR><TD width=50% style='border:dashed 1px #CCC;'>" & STrChie2(1) & anozenkazei2 & anozenkaza & "</TD><TD style='border:dashed 1px #CCC;'>" & FukaGr2 & strSplitA(12) & "</TD></TR>"
                                         End If
                                     Next
-                                    shushiHHHaile2 = "<TABLE width=95% cellpadding=3 cellspacing=0 style='border:dashed 1px #CCC;margin-top:4px;margin-left:4%;'><TBODY>" & shushiHHHaile & "</TR></TBODY></TABLE>"
+                                    shushiHHHaile2 = "<TABLE width=95% cellpadding=3 cellspacing=0 style='border:dashed 1px #CCC;margin-top:4px;margin-left:4%;'><TBODY>" & shushiHHHaile & "</TBODY></TABLE>"
 
                                 End If
 
@@ -1482,6 +1482,7 @@ Partial Module Module1
             ' This branch runs when field 5 holds no dough entries. Every dough figure is marked
             ' not computable.
             StShowGenka1 = "計算不可(<span title='原材料がひとつも入力されていないので、1000g当たりの生地原価を計算できません。'  style='cursor: help;color:blue;'>ヘルプ</span>)"
+            StShowDai2Genka1 = "計算不可(<span title='原材料がひとつも入力されていないので、1000g当たりの生地原価を計算できません。'  style='cursor: help;color:blue;'>ヘルプ</span>)"
             StShowCalory1 = "計算不可(<span title='原材料がひとつも入力されていないので、1000g当たりの生地エネルギーを計算できません。'  style='cursor: help;color:blue;'>ヘルプ</span>)"
             StShowFat1 = "計算不可(<span title='原材料がひとつも入力されていないので、1000g当たりの生地脂質を計算できません。'  style='cursor: help;color:blue;'>ヘルプ</span>)"
             StShowSeni1 = "計算不可(<span title='原材料がひとつも入力されていないので、1000g当たりの生地食物繊維総量を計算できません。'  style='cursor: help;color:blue;'>ヘルプ</span>)"
@@ -1492,6 +1493,7 @@ Partial Module Module1
             StShowYobi21 = "計算不可(<span title='原材料がひとつも入力されていないので、1000g当たりの生地の予備項目2の量を計算できません。'  style='cursor: help;color:blue;'>ヘルプ</span>)"
             StShowYobi31 = "計算不可(<span title='原材料がひとつも入力されていないので、1000g当たりの生地の予備項目3の量を計算できません。'  style='cursor: help;color:blue;'>ヘルプ</span>)"
             StShowGenka2 = "計算不可(<span title='原材料がひとつも入力されていないので、分割重量当たりの生地原価を計算できません'  style='cursor: help;color:blue;'>ヘルプ</span>)"
+            StShowDai2Genka2 = "計算不可(<span title='原材料がひとつも入力されていないので、分割重量当たりの生地原価を計算できません'  style='cursor: help;color:blue;'>ヘルプ</span>)"
             StShowCalory2 = "計算不可(<span title='原材料がひとつも入力されていないので、分割重量当たりの生地エネルギーを計算できません。'  style='cursor: help;color:blue;'>ヘルプ</span>)"
             StShowFat2 = "計算不可(<span title='原材料がひとつも入力されていないので、分割重量当たりの生地脂質を計算できません'  style='cursor: help;color:blue;'>ヘルプ</span>)"
             StShowSeni2 = "計算不可(<span title='原材料がひとつも入力されていないので、分割重量当たりの生地食物繊維総量を計算できません。'  style='cursor: help;color:blue;'>ヘルプ</span>)"
@@ -1558,7 +1560,7 @@ Partial Module Module1
                             Dim strSplit() As String
                             strSplit = Split(IngStrBuff, ",")
 
-                            If strSplit(0) = STrChie(0) And strSplit(1) = STrChie(1) Then
+                            If strSplit(0) = STrChie(0) AndAlso strSplit(1) = STrChie(1) Then
 
 
                                 Dim Genka11 As Decimal
@@ -1996,7 +1998,7 @@ Partial Module Module1
                             Dim strSplit() As String
                             strSplit = Split(IngStrBuff, ",")
 
-                            If strSplit(0) = STrChie(0) And strSplit(1) = STrChie(1) Then
+                            If strSplit(0) = STrChie(0) AndAlso strSplit(1) = STrChie(1) Then
 
 
                                 Dim Genka11 As Decimal
@@ -2495,7 +2497,7 @@ Partial Module Module1
                                             shushiHHHaile = shushiHHHaile & "<TR><TD width=50% style='border:dashed 1px #CCC;'>" & STrChie2(1) & anozenkazei2 & anozenkaza & "</TD><TD style='border:dashed 1px #CCC;'>" & FukaGr2 & "g</TD></TR>"
                                         End If
                                     Next
-                                    shushiHHHaile2 = "<TABLE width=95% cellpadding=3 cellspacing=0 style='border:dashed 1px #CCC;margin-top:4px;margin-left:4%;'><TBODY>" & shushiHHHaile & "</TR></TBODY></TABLE>"
+                                    shushiHHHaile2 = "<TABLE width=95% cellpadding=3 cellspacing=0 style='border:dashed 1px #CCC;margin-top:4px;margin-left:4%;'><TBODY>" & shushiHHHaile & "</TBODY></TABLE>"
                                 End If
 
                             Next
@@ -2675,7 +2677,7 @@ Partial Module Module1
                     If strSplitA(11) <> "" And strSplitA(11) <> "0" Then
 
 
-                        Dai2GenkaRitsu = Dai2Genka2PlusFill / strSplitA(17) * 100
+                        Dai2GenkaRitsu = Dai2Genka2PlusFill / strSplitA(11) * 100
                         ShowDai2GenkaRitsu = Math.Round(Dai2GenkaRitsu, 2, MidpointRounding.AwayFromZero)
 
 

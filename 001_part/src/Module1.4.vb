@@ -22,6 +22,7 @@ Partial Module Module1
             Dim yotei As String = ""
 
             Dim ItemFlg As String = ""
+            Dim ItemImage As String = ""
 
             If My.Computer.FileSystem.FileExists(File2) = True Then
             Else
@@ -56,13 +57,9 @@ Partial Module Module1
                 SplitResult(17) & "," & SplitResult(18) & "," & SplitResult(19) & "," & SplitResult(20) & "," & SplitResult(21) & "," & SplitResult(22) & "," & SplitResult(23) & "," & SplitResult(24) & "," & SplitResult(25) & "," & SplitResult(26) & ",削除厳禁" & vbCrLf
                     Else
                         'フラグをたてる。
-                        If My.Computer.FileSystem.FileExists(Dir & "\ItemsImage\" & SplitResult(0) & SplitResult(9)) = True Then
-                            'ファイル削除
-                            My.Computer.FileSystem.DeleteFile(Dir & "\ItemsImage\" & SplitResult(0) & SplitResult(9), Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
-                        End If
                         ' The image name is Id followed by field 9. It is sent to the recycle bin
-                        ' while the file is still being read, so it is gone even if the later
-                        ' write fails.
+                        ' only after the file has been rewritten without this line.
+                        ItemImage = Dir & "\ItemsImage\" & SplitResult(0) & SplitResult(9)
                         ItemFlg = "yes"
                     End If
                 End While
@@ -99,6 +96,11 @@ Partial Module Module1
                 '開いてるファイルを, 閉じる.
                 FileClose(2)
             End Try
+
+            If My.Computer.FileSystem.FileExists(ItemImage) = True Then
+                'ファイル削除
+                My.Computer.FileSystem.DeleteFile(ItemImage, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+            End If
 
 
             'データを削除すると、ReNeW2_1でエラーの原因になるため、ReNeW2_1を一旦空にする

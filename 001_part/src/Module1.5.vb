@@ -132,12 +132,12 @@ Partial Module Module1
                     Do While Not EOF(32)
                         IngStrBuff = LineInput(32)
                         Dim AfterSplit() As String = Split(IngStrBuff, ",")
-                        ' VB's And evaluates both sides, so every line in the file, matching or
-                        ' not, needs at least two comma fields, and each recipe entry needs at
-                        ' least two # parts. Otherwise the index throws and the Catch ends the
-                        ' whole calculation. A second matching line for the same entry is added to
-                        ' the sums again and listed twice.
-                        If AfterSplit(0) = IngredientSplit(0) And _
+                        ' AndAlso reads field 1 only when the code matches, so a blank or
+                        ' one-field line is skipped. A matching entry needs at least two # parts,
+                        ' or the index throws and the Catch ends the whole calculation. A second
+                        ' matching line for the same entry is added to the sums again and listed
+                        ' twice.
+                        If AfterSplit(0) = IngredientSplit(0) AndAlso _
                             AfterSplit(1) = IngredientSplit(1) Then
 
                             Dim IngPrice As Decimal = 0
