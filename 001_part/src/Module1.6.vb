@@ -17,6 +17,7 @@ Partial Module Module1
         Dim b As String
         Dim newfile As String
         Dim splitrecord As String()
+        Dim IngImage As String = ""
         a = MsgBox("削除してもよろしいですか？" & vbNewLine & vbNewLine & "削除すると、削除した原材料が、登録済の製品、自家製原材料に使用されている場合、それらの原価や熱量が正確に計算できなくなります。", vbOKCancel, "削除の確認")
         If a = vbOK Then
             If My.Computer.FileSystem.DirectoryExists(Dir) = False Then
@@ -67,12 +68,9 @@ Partial Module Module1
                             "," & splitrecord(21) & "," & splitrecord(22) & "," & splitrecord(23) & "," & splitrecord(24) & "," & splitrecord(25) & "," & splitrecord(26) & "," & splitrecord(27) & "," & splitrecord(28) & "," & splitrecord(29) & "," & splitrecord(30) &
                             "," & splitrecord(31) & "," & splitrecord(32) & "," & splitrecord(33) & "," & splitrecord(34) & "," & splitrecord(35) & "," & splitrecord(36) & "," & splitrecord(37) & ",削除厳禁" & vbNewLine
                         Else
-                            ' The image file name is the Id followed directly by field 9. Every
-                            ' line with this Id has its image sent to the recycle bin, and this
-                            ' happens while reading, before the data file is rewritten.
-                            If My.Computer.FileSystem.FileExists(Dir & "\IngImage\" & splitrecord(0) & splitrecord(9)) Then
-                                My.Computer.FileSystem.DeleteFile(Dir & "\IngImage\" & splitrecord(0) & splitrecord(9), FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
-                            End If
+                            ' The image file name is the Id followed directly by field 9. It is sent
+                            ' to the recycle bin once the data file has been rewritten.
+                            IngImage = Dir & "\IngImage\" & splitrecord(0) & splitrecord(9)
                         End If
                     Loop
                 Catch ex As Exception
@@ -94,6 +92,9 @@ Partial Module Module1
                 Finally
                     FileClose(2)
                 End Try
+                If My.Computer.FileSystem.FileExists(IngImage) Then
+                    My.Computer.FileSystem.DeleteFile(IngImage, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
+                End If
                 Try
                     ' Called only after the file no longer holds the record, with the deleted Id.
                     JikaGenKeisan_WhenGenChanged(Id)
@@ -122,6 +123,7 @@ Partial Module Module1
         Dim b As String
         Dim newfile As String
         Dim splitrecord As String()
+        Dim IngImage As String = ""
         a = MsgBox("削除してもよろしいですか？" & vbNewLine & vbNewLine & "削除すると、削除した自家製原材料が、登録済の製品に使用されている場合、その原価や熱量が正確に計算できなくなります。", vbOKCancel, "削除の確認")
         If a = vbOK Then
             If My.Computer.FileSystem.DirectoryExists(Dir) = False Then
@@ -167,9 +169,7 @@ Partial Module Module1
                              "," & splitrecord(31) & "," & splitrecord(32) & "," & splitrecord(33) & "," & splitrecord(34) & "," & splitrecord(35) & "," & splitrecord(36) & "," & splitrecord(37) & "," & splitrecord(38) & "," & splitrecord(39) & "," & splitrecord(40) &
                              "," & splitrecord(41) & "," & splitrecord(42) & ",削除厳禁" & vbNewLine
                         Else
-                            If My.Computer.FileSystem.FileExists(Dir & "\IngImage\" & splitrecord(0) & splitrecord(9)) Then
-                                My.Computer.FileSystem.DeleteFile(Dir & "\IngImage\" & splitrecord(0) & splitrecord(9), FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
-                            End If
+                            IngImage = Dir & "\IngImage\" & splitrecord(0) & splitrecord(9)
                         End If
                     Loop
                 Catch ex As Exception
@@ -187,6 +187,9 @@ Partial Module Module1
                 Finally
                     FileClose(2)
                 End Try
+                If My.Computer.FileSystem.FileExists(IngImage) Then
+                    My.Computer.FileSystem.DeleteFile(IngImage, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
+                End If
                 Try
                     ' Unlike GenSakujo, nothing is recalculated here after the deletion.
                     Form1.WebBrowser1.Navigate("")

@@ -57,6 +57,7 @@ Partial Module Module1
         Dim newfile As String = ""
         Dim b As String = ""
         Dim splitrecord As String()
+        Dim PkgImage As String = ""
         If MsgBox("削除してもよろしいですか？", vbOKCancel, "削除の確認") <> vbOK Then
             Exit Sub
         End If
@@ -74,9 +75,7 @@ Partial Module Module1
                     "," & splitrecord(11) & "," & splitrecord(12) & "," & splitrecord(13) & "," & splitrecord(14) & "," & splitrecord(15) & "," & splitrecord(16) & "," & splitrecord(17) & "," & splitrecord(18) & "," & splitrecord(19) & ",削除厳禁" & vbNewLine
                 Else
                     b = "a"
-                    If My.Computer.FileSystem.FileExists(Dir & "\PkgImage\" & splitrecord(0) & splitrecord(10)) Then
-                        My.Computer.FileSystem.DeleteFile(Dir & "\PkgImage\" & splitrecord(0) & splitrecord(10), FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
-                    End If
+                    PkgImage = Dir & "\PkgImage\" & splitrecord(0) & splitrecord(10)
                 End If
             Loop
         Catch ex As Exception
@@ -98,6 +97,9 @@ Partial Module Module1
         Finally
             FileClose(2)
         End Try
+        If My.Computer.FileSystem.FileExists(PkgImage) Then
+            My.Computer.FileSystem.DeleteFile(PkgImage, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
+        End If
         MsgBox("削除しました。", vbOKOnly + vbInformation, "お知らせ")
         Houzaitou_Load()
 
