@@ -3,14 +3,11 @@ Imports System.IO
 Imports Microsoft.VisualBasic.FileIO.FileSystem
 Partial Public Class Form3
     Inherits Form
-#Region "Button2_Click event"
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         ' The dialog result is not checked here, because the picture is loaded in the FileOk
         ' handler.
         OpenFileDialog1.ShowDialog()
     End Sub
-#End Region
-#Region "OpenFileDialog1_FileOk event"
     ''' <summary>
     ''' This runs only after the user confirms a file in the dialog.
     ''' </summary>
@@ -51,13 +48,9 @@ Partial Public Class Form3
             MsgBox(caught.Message)
         End Try
     End Sub
-#End Region
-#Region "Button3_Click event"
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Me.Close()
     End Sub
-#End Region
-#Region "Button4_Click event"
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         ' This clears the same picture and info boxes that the full reset clears, and leaves the
         ' ingredient lines alone.
@@ -67,8 +60,6 @@ Partial Public Class Form3
         TextBox23.Text = ""
         TextBox24.Text = ""
     End Sub
-#End Region
-#Region "Button5_Click event"
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         TextBox1.Text = ""
         TextBox2.Text = ""
@@ -319,8 +310,6 @@ Partial Public Class Form3
             Exit Sub
         End Try
     End Sub
-#End Region
-#Region "Button6_Click event"
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         If TreeView1.Visible = False Then
             ' Location is in the parent's coordinates, so the tree lines up with the combo only
@@ -337,8 +326,6 @@ Partial Public Class Form3
             TreeView1.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView1_LostFocus event"
     Private Sub TreeView1_LostFocus(sender As Object, e As EventArgs) Handles TreeView1.LostFocus
         ' When focus has moved to this line's own button, the tree stays up, so Button6_Click sees
         ' it visible and hides it. Hiding it here would make that click reopen it, and the button
@@ -348,8 +335,6 @@ Partial Public Class Form3
             TreeView1.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView1_NodeMouseDoubleClick event"
     Private Sub TreeView1_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView1.NodeMouseDoubleClick
         ' The first click of the double-click selects the node, so SelectedNode is the one
         ' clicked. Any node can be picked, including a parent with children, and its text goes
@@ -359,8 +344,6 @@ Partial Public Class Form3
         TreeView1.CollapseAll()
         TreeView1.Visible = False
     End Sub
-#End Region
-#Region "Button7_Click event"
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         If TreeView2.Visible = False Then
             TreeView2.Left = ComboBox2.Location.X
@@ -372,23 +355,17 @@ Partial Public Class Form3
             TreeView2.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView2_LostFocus event"
     Private Sub TreeView2_LostFocus(sender As Object, e As EventArgs) Handles TreeView2.LostFocus
         If Button7.Focused = False Then
             TreeView2.CollapseAll()
             TreeView2.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView2_NodeMouseDoubleClick event"
     Private Sub TreeView2_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView2.NodeMouseDoubleClick
         ComboBox2.Text = TreeView2.SelectedNode.Text
         TreeView2.CollapseAll()
         TreeView2.Visible = False
     End Sub
-#End Region
-#Region "Button8_Click event"
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         If TreeView3.Visible = False Then
             TreeView3.Left = ComboBox3.Location.X
@@ -400,23 +377,17 @@ Partial Public Class Form3
             TreeView3.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView3_LostFocus event"
     Private Sub TreeView3_LostFocus(sender As Object, e As EventArgs) Handles TreeView3.LostFocus
         If Button8.Focused = False Then
             TreeView3.CollapseAll()
             TreeView3.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView3_NodeMouseDoubleClick event"
     Private Sub TreeView3_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView3.NodeMouseDoubleClick
         ComboBox3.Text = TreeView3.SelectedNode.Text
         TreeView3.CollapseAll()
         TreeView3.Visible = False
     End Sub
-#End Region
-#Region "Button9_Click event"
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         If TreeView4.Visible = False Then
             TreeView4.Left = ComboBox4.Location.X
@@ -428,23 +399,17 @@ Partial Public Class Form3
             TreeView4.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView4_LostFocus event"
     Private Sub TreeView4_LostFocus(sender As Object, e As EventArgs) Handles TreeView4.LostFocus
         If Button9.Focused = False Then
             TreeView4.CollapseAll()
             TreeView4.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView4_NodeMouseDoubleClick event"
     Private Sub TreeView4_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView4.NodeMouseDoubleClick
         ComboBox4.Text = TreeView4.SelectedNode.Text
         TreeView4.CollapseAll()
         TreeView4.Visible = False
     End Sub
-#End Region
-#Region "Button10_Click event"
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         If TreeView5.Visible = False Then
             TreeView5.Left = ComboBox5.Location.X
@@ -456,23 +421,17 @@ Partial Public Class Form3
             TreeView5.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView5_LostFocus event"
     Private Sub TreeView5_LostFocus(sender As Object, e As EventArgs) Handles TreeView5.LostFocus
         If Button10.Focused = False Then
             TreeView5.CollapseAll()
             TreeView5.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView5_NodeMouseDoubleClick event"
     Private Sub TreeView5_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView5.NodeMouseDoubleClick
         ComboBox5.Text = TreeView5.SelectedNode.Text
         TreeView5.CollapseAll()
         TreeView5.Visible = False
     End Sub
-#End Region
-#Region "Button11_Click event"
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         If TreeView6.Visible = False Then
             TreeView6.Left = ComboBox6.Location.X
@@ -484,23 +443,17 @@ Partial Public Class Form3
             TreeView6.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView6_LostFocus event"
     Private Sub TreeView6_LostFocus(sender As Object, e As EventArgs) Handles TreeView6.LostFocus
         If Button11.Focused = False Then
             TreeView6.CollapseAll()
             TreeView6.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView6_NodeMouseDoubleClick event"
     Private Sub TreeView6_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView6.NodeMouseDoubleClick
         ComboBox6.Text = TreeView6.SelectedNode.Text
         TreeView6.CollapseAll()
         TreeView6.Visible = False
     End Sub
-#End Region
-#Region "Button12_Click event"
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         If TreeView7.Visible = False Then
             TreeView7.Left = ComboBox7.Location.X
@@ -512,23 +465,17 @@ Partial Public Class Form3
             TreeView7.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView7_LostFocus event"
     Private Sub TreeView7_LostFocus(sender As Object, e As EventArgs) Handles TreeView7.LostFocus
         If Button12.Focused = False Then
             TreeView7.CollapseAll()
             TreeView7.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView7_NodeMouseDoubleClick event"
     Private Sub TreeView7_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView7.NodeMouseDoubleClick
         ComboBox7.Text = TreeView7.SelectedNode.Text
         TreeView7.CollapseAll()
         TreeView7.Visible = False
     End Sub
-#End Region
-#Region "Button13_Click event"
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         If TreeView8.Visible = False Then
             TreeView8.Left = ComboBox8.Location.X
@@ -540,23 +487,17 @@ Partial Public Class Form3
             TreeView8.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView8_LostFocus event"
     Private Sub TreeView8_LostFocus(sender As Object, e As EventArgs) Handles TreeView8.LostFocus
         If Button13.Focused = False Then
             TreeView8.CollapseAll()
             TreeView8.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView8_NodeMouseDoubleClick event"
     Private Sub TreeView8_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView8.NodeMouseDoubleClick
         ComboBox8.Text = TreeView8.SelectedNode.Text
         TreeView8.CollapseAll()
         TreeView8.Visible = False
     End Sub
-#End Region
-#Region "Button14_Click event"
     Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         If TreeView9.Visible = False Then
             TreeView9.Left = ComboBox9.Location.X
@@ -568,23 +509,17 @@ Partial Public Class Form3
             TreeView9.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView9_LostFocus event"
     Private Sub TreeView9_LostFocus(sender As Object, e As EventArgs) Handles TreeView9.LostFocus
         If Button14.Focused = False Then
             TreeView9.CollapseAll()
             TreeView9.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView9_NodeMouseDoubleClick event"
     Private Sub TreeView9_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView9.NodeMouseDoubleClick
         ComboBox9.Text = TreeView9.SelectedNode.Text
         TreeView9.CollapseAll()
         TreeView9.Visible = False
     End Sub
-#End Region
-#Region "Button15_Click event"
     Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
         If TreeView10.Visible = False Then
             TreeView10.Left = ComboBox10.Location.X
@@ -596,23 +531,17 @@ Partial Public Class Form3
             TreeView10.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView10_LostFocus event"
     Private Sub TreeView10_LostFocus(sender As Object, e As EventArgs) Handles TreeView10.LostFocus
         If Button15.Focused = False Then
             TreeView10.CollapseAll()
             TreeView10.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView10_NodeMouseDoubleClick event"
     Private Sub TreeView10_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView10.NodeMouseDoubleClick
         ComboBox10.Text = TreeView10.SelectedNode.Text
         TreeView10.CollapseAll()
         TreeView10.Visible = False
     End Sub
-#End Region
-#Region "Button16_Click event"
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
         If TreeView11.Visible = False Then
             TreeView11.Left = ComboBox11.Location.X
@@ -624,23 +553,17 @@ Partial Public Class Form3
             TreeView11.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView11_LostFocus event"
     Private Sub TreeView11_LostFocus(sender As Object, e As EventArgs) Handles TreeView11.LostFocus
         If Button16.Focused = False Then
             TreeView11.CollapseAll()
             TreeView11.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView11_NodeMouseDoubleClick event"
     Private Sub TreeView11_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView11.NodeMouseDoubleClick
         ComboBox11.Text = TreeView11.SelectedNode.Text
         TreeView11.CollapseAll()
         TreeView11.Visible = False
     End Sub
-#End Region
-#Region "Button17_Click event"
     Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
         If TreeView12.Visible = False Then
             TreeView12.Left = ComboBox12.Location.X
@@ -652,23 +575,17 @@ Partial Public Class Form3
             TreeView12.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView12_LostFocus event"
     Private Sub TreeView12_LostFocus(sender As Object, e As EventArgs) Handles TreeView12.LostFocus
         If Button17.Focused = False Then
             TreeView12.CollapseAll()
             TreeView12.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView12_NodeMouseDoubleClick event"
     Private Sub TreeView12_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView12.NodeMouseDoubleClick
         ComboBox12.Text = TreeView12.SelectedNode.Text
         TreeView12.CollapseAll()
         TreeView12.Visible = False
     End Sub
-#End Region
-#Region "Button18_Click event"
     Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
         If TreeView13.Visible = False Then
             TreeView13.Left = ComboBox13.Location.X
@@ -680,23 +597,17 @@ Partial Public Class Form3
             TreeView13.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView13_LostFocus event"
     Private Sub TreeView13_LostFocus(sender As Object, e As EventArgs) Handles TreeView13.LostFocus
         If Button18.Focused = False Then
             TreeView13.CollapseAll()
             TreeView13.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView13_NodeMouseDoubleClick event"
     Private Sub TreeView13_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView13.NodeMouseDoubleClick
         ComboBox13.Text = TreeView13.SelectedNode.Text
         TreeView13.CollapseAll()
         TreeView13.Visible = False
     End Sub
-#End Region
-#Region "Button19_Click event"
     Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click
         If TreeView14.Visible = False Then
             TreeView14.Left = ComboBox14.Location.X
@@ -708,23 +619,17 @@ Partial Public Class Form3
             TreeView14.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView14_LostFocus event"
     Private Sub TreeView14_LostFocus(sender As Object, e As EventArgs) Handles TreeView14.LostFocus
         If Button19.Focused = False Then
             TreeView14.CollapseAll()
             TreeView14.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView14_NodeMouseDoubleClick event"
     Private Sub TreeView14_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView14.NodeMouseDoubleClick
         ComboBox14.Text = TreeView14.SelectedNode.Text
         TreeView14.CollapseAll()
         TreeView14.Visible = False
     End Sub
-#End Region
-#Region "Button20_Click event"
     Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
         If TreeView15.Visible = False Then
             TreeView15.Left = ComboBox15.Location.X
@@ -738,23 +643,17 @@ Partial Public Class Form3
             TreeView15.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView15_LostFocus event"
     Private Sub TreeView15_LostFocus(sender As Object, e As EventArgs) Handles TreeView15.LostFocus
         If Button20.Focused = False Then
             TreeView15.CollapseAll()
             TreeView15.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView15_NodeMouseDoubleClick event"
     Private Sub TreeView15_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView15.NodeMouseDoubleClick
         ComboBox15.Text = TreeView15.SelectedNode.Text
         TreeView15.CollapseAll()
         TreeView15.Visible = False
     End Sub
-#End Region
-#Region "Button21_Click event"
     Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
         If TreeView16.Visible = False Then
             TreeView16.Left = ComboBox15_1.Location.X
@@ -766,23 +665,17 @@ Partial Public Class Form3
             TreeView16.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView16_LostFocus event"
     Private Sub TreeView16_LostFocus(sender As Object, e As EventArgs) Handles TreeView16.LostFocus
         If Button21.Focused = False Then
             TreeView16.CollapseAll()
             TreeView16.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView16_NodeMouseDoubleClick event"
     Private Sub TreeView16_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView16.NodeMouseDoubleClick
         ComboBox15_1.Text = TreeView16.SelectedNode.Text
         TreeView16.CollapseAll()
         TreeView16.Visible = False
     End Sub
-#End Region
-#Region "Button22_Click event"
     Private Sub Button22_Click(sender As Object, e As EventArgs) Handles Button22.Click
         If TreeView17.Visible = False Then
             TreeView17.Left = ComboBox15_2.Location.X
@@ -794,23 +687,17 @@ Partial Public Class Form3
             TreeView17.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView17_LostFocus event"
     Private Sub TreeView17_LostFocus(sender As Object, e As EventArgs) Handles TreeView17.LostFocus
         If Button22.Focused = False Then
             TreeView17.CollapseAll()
             TreeView17.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView17_NodeMouseDoubleClick event"
     Private Sub TreeView17_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView17.NodeMouseDoubleClick
         ComboBox15_2.Text = TreeView17.SelectedNode.Text
         TreeView17.CollapseAll()
         TreeView17.Visible = False
     End Sub
-#End Region
-#Region "Button23_Click event"
     Private Sub Button23_Click(sender As Object, e As EventArgs) Handles Button23.Click
         If TreeView18.Visible = False Then
             TreeView18.Left = ComboBox15_3.Location.X
@@ -822,23 +709,17 @@ Partial Public Class Form3
             TreeView18.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView18_LostFocus event"
     Private Sub TreeView18_LostFocus(sender As Object, e As EventArgs) Handles TreeView18.LostFocus
         If Button23.Focused = False Then
             TreeView18.CollapseAll()
             TreeView18.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView18_NodeMouseDoubleClick event"
     Private Sub TreeView18_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView18.NodeMouseDoubleClick
         ComboBox15_3.Text = TreeView18.SelectedNode.Text
         TreeView18.CollapseAll()
         TreeView18.Visible = False
     End Sub
-#End Region
-#Region "Button24_Click event"
     Private Sub Button24_Click(sender As Object, e As EventArgs) Handles Button24.Click
         If TreeView19.Visible = False Then
             TreeView19.Left = ComboBox15_4.Location.X
@@ -850,23 +731,17 @@ Partial Public Class Form3
             TreeView19.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView19_LostFocus event"
     Private Sub TreeView19_LostFocus(sender As Object, e As EventArgs) Handles TreeView19.LostFocus
         If Button24.Focused = False Then
             TreeView19.CollapseAll()
             TreeView19.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView19_NodeMouseDoubleClick event"
     Private Sub TreeView19_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView19.NodeMouseDoubleClick
         ComboBox15_4.Text = TreeView19.SelectedNode.Text
         TreeView19.CollapseAll()
         TreeView19.Visible = False
     End Sub
-#End Region
-#Region "Button25_Click event"
     Private Sub Button25_Click(sender As Object, e As EventArgs) Handles Button25.Click
         If TreeView20.Visible = False Then
             TreeView20.Left = ComboBox15_5.Location.X
@@ -878,23 +753,17 @@ Partial Public Class Form3
             TreeView20.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView20_LostFocus event"
     Private Sub TreeView20_LostFocus(sender As Object, e As EventArgs) Handles TreeView20.LostFocus
         If Button25.Focused = False Then
             TreeView20.CollapseAll()
             TreeView20.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView20_NodeMouseDoubleClick event"
     Private Sub TreeView20_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView20.NodeMouseDoubleClick
         ComboBox15_5.Text = TreeView20.SelectedNode.Text
         TreeView20.CollapseAll()
         TreeView20.Visible = False
     End Sub
-#End Region
-#Region "Button26_Click event"
     Private Sub Button26_Click(sender As Object, e As EventArgs) Handles Button26.Click
         If TreeView21.Visible = False Then
             TreeView21.Left = ComboBox16.Location.X
@@ -906,23 +775,17 @@ Partial Public Class Form3
             TreeView21.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView21_LostFocus event"
     Private Sub TreeView21_LostFocus(sender As Object, e As EventArgs) Handles TreeView21.LostFocus
         If Button26.Focused = False Then
             TreeView21.CollapseAll()
             TreeView21.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView21_NodeMouseDoubleClick event"
     Private Sub TreeView21_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView21.NodeMouseDoubleClick
         ComboBox16.Text = TreeView21.SelectedNode.Text
         TreeView21.CollapseAll()
         TreeView21.Visible = False
     End Sub
-#End Region
-#Region "Button27_Click event"
     Private Sub Button27_Click(sender As Object, e As EventArgs) Handles Button27.Click
         If TreeView22.Visible = False Then
             TreeView22.Left = ComboBox17.Location.X
@@ -934,13 +797,10 @@ Partial Public Class Form3
             TreeView22.Visible = False
         End If
     End Sub
-#End Region
-#Region "TreeView22_LostFocus event"
     Private Sub TreeView22_LostFocus(sender As Object, e As EventArgs) Handles TreeView22.LostFocus
         If Button27.Focused = False Then
             TreeView22.CollapseAll()
             TreeView22.Visible = False
         End If
     End Sub
-#End Region
 End Class
