@@ -214,21 +214,21 @@ Partial Module Module1
         If strSplitA(16) = "" Then
             strSplitA(16) = "100"
         End If
-        Dim anozenka As String
-        anozenka = ""
+        Dim TaxNote As String
+        TaxNote = ""
 
-        Dim anozenka2 As String
-        anozenka2 = ""
+        Dim OtherTaxNote As String
+        OtherTaxNote = ""
 
         ' Config1 "税抜き" or empty labels the first price set (P) as tax-exclusive and the second
         ' (P2) as tax-inclusive; "税込み" swaps the labels. Any other value leaves both labels empty.
         If Config1 = "税抜き" Or Config1 = "" Then
-            anozenka = " (税抜き)"
-            anozenka2 = " (税込み)"
+            TaxNote = " (税抜き)"
+            OtherTaxNote = " (税込み)"
 
         ElseIf Config1 = "税込み" Then
-            anozenka = " (税込み)"
-            anozenka2 = " (税抜き)"
+            TaxNote = " (税込み)"
+            OtherTaxNote = " (税抜き)"
         End If
         ' ListBox7 gets the dough rows in the order they are found, and ListBox8 the same rows
         ' sorted with per-portion grams. ListBox9 and ListBox10 do the same for fillings.
@@ -238,19 +238,19 @@ Partial Module Module1
         Form1.ListBox10.Items.Clear()
         If strSplitA(5) <> "" Then
             ' Dough entries are separated by "<>".
-            Dim strhhaile() As String = Split(strSplitA(5), "<>")
+            Dim HaigoEntries() As String = Split(strSplitA(5), "<>")
 
             IncaseDelledButSomething = 0
-            For Each strhhaileVar As String In strhhaile
+            For Each HaigoEntry As String In HaigoEntries
 
-                Dim ThoseStrB As String
-                ThoseStrB = ""
+                Dim EntryFound As String
+                EntryFound = ""
                 PreIngCheck = 0
 
-                Dim STrChie() As String
+                Dim HaigoFields() As String
                 ' A dough entry has the form code#name#grams#section heading. The grams must
                 ' convert to Decimal, or the Catch of this entry's Try ends the method.
-                STrChie = Split(strhhaileVar, "#")
+                HaigoFields = Split(HaigoEntry, "#")
 
                 Try
                     If My.Computer.FileSystem.FileExists(File) Then
@@ -267,7 +267,7 @@ Partial Module Module1
 
                                 ' An entry matches only on both code and name. An ingredient
                                 ' renamed in the file no longer matches and is treated as deleted.
-                                If strSplit(0) = STrChie(0) AndAlso strSplit(1) = STrChie(1) Then
+                                If strSplit(0) = HaigoFields(0) AndAlso strSplit(1) = HaigoFields(1) Then
 
 
                                     Dim Genka11 As Decimal
@@ -325,7 +325,7 @@ Partial Module Module1
                                     Dim Genka262 As Decimal = 1
 
                                     Dim GB As Decimal
-                                    GB = STrChie(2)
+                                    GB = HaigoFields(2)
 
                                     Dim gramNoGenka As String = ""
                                     ' A missing price, or an empty or "0" amount, leaves the line
@@ -521,7 +521,7 @@ Partial Module Module1
                                     HaigoAll = HaigoAll + GB
                                     PreIngCheck = PreIngCheck + 1
                                     IncaseDelledButSomething = IncaseDelledButSomething + 1
-                                    ThoseStrB = "atta"
+                                    EntryFound = "atta"
 
                                     ' Exit Do makes only the first line with the same code and
                                     ' name count. Later duplicate lines are ignored.
@@ -541,9 +541,9 @@ Partial Module Module1
                     ' Entries without "J" in the code get their deleted row right after the
                     ' ingredient-file search. Entries with "J" get theirs after the homemade-file
                     ' search below.
-                    If ThoseStrB = "" And STrChie(0).Contains("J") = False Then
+                    If EntryFound = "" And HaigoFields(0).Contains("J") = False Then
 
-                        Form1.ListBox7.Items.Add(STrChie(2) & "," & STrChie(0) & "<>" & STrChie(1) & "(削除済)<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-")
+                        Form1.ListBox7.Items.Add(HaigoFields(2) & "," & HaigoFields(0) & "<>" & HaigoFields(1) & "(削除済)<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-")
                     End If
 
                     ' The homemade file is searched for every entry, whether or not the ingredient
@@ -557,7 +557,7 @@ Partial Module Module1
                             strSplit = Split(IngStrBuff, ",")
                             Try
 
-                                If strSplit(0) = STrChie(0) AndAlso strSplit(1) = STrChie(1) Then
+                                If strSplit(0) = HaigoFields(0) AndAlso strSplit(1) = HaigoFields(1) Then
 
 
                                     Dim Genka11 As Decimal
@@ -615,7 +615,7 @@ Partial Module Module1
                                     Dim Genka262 As Decimal = 1
 
                                     Dim GB As Decimal
-                                    GB = STrChie(2)
+                                    GB = HaigoFields(2)
 
                                     Dim gramNoGenka As String = ""
                                     ' Homemade lines use other fields: price 10 per amount 11,
@@ -765,7 +765,7 @@ Partial Module Module1
                                     HaigoAll = HaigoAll + GB
                                     PreIngCheck = PreIngCheck + 1
                                     IncaseDelledButSomething = IncaseDelledButSomething + 1
-                                    ThoseStrB = "atta"
+                                    EntryFound = "atta"
                                     Exit Do
                                 End If
                             Catch ex As Exception
@@ -777,15 +777,15 @@ Partial Module Module1
                     End If
 
 
-                    If ThoseStrB = "" Then
+                    If EntryFound = "" Then
                         ' The grams of an unmatched entry still count in HaigoAll, so the
                         ' per-portion split below uses the recipe's full stated weight. IngCheck
                         ' blocks the dough totals for such a recipe in any case.
-                        HaigoAll = HaigoAll + STrChie(2)
+                        HaigoAll = HaigoAll + HaigoFields(2)
                     End If
-                    If ThoseStrB = "" And STrChie(0).Contains("J") = True Then
+                    If EntryFound = "" And HaigoFields(0).Contains("J") = True Then
 
-                        Form1.ListBox7.Items.Add(STrChie(2) & "," & STrChie(0) & "<>" & STrChie(1) & "[自家製](削除済)<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-")
+                        Form1.ListBox7.Items.Add(HaigoFields(2) & "," & HaigoFields(0) & "<>" & HaigoFields(1) & "[自家製](削除済)<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-")
 
                     End If
                     ' An entry found in neither file is counted in IngCheck, which blocks every
@@ -794,59 +794,59 @@ Partial Module Module1
                     If PreIngCheck = 0 Then
                         IngCheck = IngCheck + 1
 
-                        If List1.Contains(STrChie(0)) = False Then
-                            List1.Add(STrChie(0))
+                        If List1.Contains(HaigoFields(0)) = False Then
+                            List1.Add(HaigoFields(0))
                         End If
 
 
                     End If
                     ' A non-empty field 3 adds a section heading row above this entry.
-                    If STrChie(3) <> "" Then
+                    If HaigoFields(3) <> "" Then
 
-                        HaigoShow = HaigoShow & "<TR><TD colspan=2><B>[" & STrChie(3) & "]</B></TD></TR>"
+                        HaigoShow = HaigoShow & "<TR><TD colspan=2><B>[" & HaigoFields(3) & "]</B></TD></TR>"
 
                     End If
 
 
-                    Dim anozenkazei As String
+                    Dim JikaWord As String
                     ' JikaAddWord is appended after the name of an entry whose code contains "J".
-                    If STrChie(0).Contains("J") Then
-                        anozenkazei = JikaAddWord
+                    If HaigoFields(0).Contains("J") Then
+                        JikaWord = JikaAddWord
                     Else
-                        anozenkazei = ""
+                        JikaWord = ""
                     End If
 
-                    Dim shushiHHHaile As String = ""
-                    Dim shushiHHHaile2 As String = ""
-                    If STrChie(0).Contains("J") Then
+                    Dim SubRows As String = ""
+                    Dim SubTable As String = ""
+                    If HaigoFields(0).Contains("J") Then
                         Try
-                            shushiHHHaile = ""
-                            shushiHHHaile2 = ""
+                            SubRows = ""
+                            SubTable = ""
 
                             For Each strFuka As String In strFukaList
 
-                                Dim shusFukaList() As String = Split(strFuka, ",")
-                                If STrChie(0) = shusFukaList(0) Then
+                                Dim JikaLineFields() As String = Split(strFuka, ",")
+                                If HaigoFields(0) = JikaLineFields(0) Then
                                     ' Field 5 of the homemade line holds its sub-entries in the
                                     ' same code#name#grams#section form.
-                                    Dim haileB() As String = Split(shusFukaList(5), "<>")
-                                    Dim FukaHaileMkei As Decimal = Nothing
-                                    For Each haileShoshiVar As String In haileB
-                                        Dim bbbb() As String = Split(haileShoshiVar, "#")
-                                        ' FukaHaileMkei is the total grams of the homemade item's
+                                    Dim SubEntries() As String = Split(JikaLineFields(5), "<>")
+                                    Dim SubGramsTotal As Decimal = Nothing
+                                    For Each SubEntry As String In SubEntries
+                                        Dim SubEntryFields() As String = Split(SubEntry, "#")
+                                        ' SubGramsTotal is the total grams of the homemade item's
                                         ' sub-entries. If it is 0, the share division below
                                         ' throws, the Catch shows the message, and the whole
                                         ' calculation ends there.
-                                        FukaHaileMkei = FukaHaileMkei + bbbb(2)
+                                        SubGramsTotal = SubGramsTotal + SubEntryFields(2)
                                     Next
 
                                     '自家製具材の表示
-                                    For Each haileShoshiVar As String In haileB
-                                        Dim anozenkaza As String = ""
+                                    For Each SubEntry As String In SubEntries
+                                        Dim SubTaxRateNote As String = ""
                                         PreIngCheck2 = 0
 
-                                        Dim STrChie2() As String
-                                        STrChie2 = Split(haileShoshiVar, "#")
+                                        Dim SubFields() As String
+                                        SubFields = Split(SubEntry, "#")
 
                                         If My.Computer.FileSystem.FileExists(File) Then
                                             For Each genLine As String In strGenList
@@ -870,10 +870,10 @@ Partial Module Module1
 
                                                 ' If several lines match, the last one sets the tax
                                                 ' label.
-                                                If StrOutputList(0) = STrChie2(0) And StrOutputList(1) = STrChie2(1) Then
+                                                If StrOutputList(0) = SubFields(0) And StrOutputList(1) = SubFields(1) Then
 
                                                     PreIngCheck2 = PreIngCheck2 + 1
-                                                    anozenkaza = " <small>(税率" & StrOutputList(30) * 100 & "%)</small>"
+                                                    SubTaxRateNote = " <small>(税率" & StrOutputList(30) * 100 & "%)</small>"
                                                 End If
                                             Next
 
@@ -882,47 +882,47 @@ Partial Module Module1
                                         If PreIngCheck2 = 0 Then
                                             IngCheck2 = IngCheck2 + 1
 
-                                            If List3.Contains(STrChie2(0)) = False Then
-                                                List3.Add(STrChie2(0))
+                                            If List3.Contains(SubFields(0)) = False Then
+                                                List3.Add(SubFields(0))
                                             End If
 
 
                                         End If
-                                        If STrChie2(3) <> "" Then
-                                            shushiHHHaile = shushiHHHaile & "<TR><TD colspan=2 style='border:dashed 1px #CCC;'><B>[" & STrChie2(3) & "]</B></TD></TR>"
+                                        If SubFields(3) <> "" Then
+                                            SubRows = SubRows & "<TR><TD colspan=2 style='border:dashed 1px #CCC;'><B>[" & SubFields(3) & "]</B></TD></TR>"
                                         End If
-                                        Dim anozenkazei2 As String
-                                        If STrChie2(0).Contains("J") Then
-                                            anozenkazei2 = JikaAddWord
+                                        Dim SubJikaWord As String
+                                        If SubFields(0).Contains("J") Then
+                                            SubJikaWord = JikaAddWord
                                         Else
-                                            anozenkazei2 = ""
+                                            SubJikaWord = ""
                                         End If
-                                        Dim FukaGr2 As Decimal = Nothing
+                                        Dim SubGrams As Decimal = Nothing
                                         ' This is the share of one sub-ingredient in the grams of
                                         ' the homemade item used in this recipe. Example:
                                         ' sub-entries of 400 g and 100 g (500 g in total) with 50
                                         ' g of the homemade item in the recipe: 400 × 50 / 500 =
                                         ' 40 g and 100 × 50 / 500 = 10 g.
-                                        FukaGr2 = STrChie2(2) * STrChie(2) / FukaHaileMkei
-                                        FukaGr2 = Math.Round(FukaGr2, 2, MidpointRounding.AwayFromZero)
-                                        FukaGr2 = Double.Parse(FukaGr2)
-                                        FukaGr2 = Decimal.Parse(FukaGr2)
-                                        Dim Fukahaiding As String = "no"
+                                        SubGrams = SubFields(2) * HaigoFields(2) / SubGramsTotal
+                                        SubGrams = Math.Round(SubGrams, 2, MidpointRounding.AwayFromZero)
+                                        SubGrams = Double.Parse(SubGrams)
+                                        SubGrams = Decimal.Parse(SubGrams)
+                                        Dim SubRowMarked As String = "no"
 
                                         ' List3 grows through the whole call. A code found missing
                                         ' at any earlier point also marks later rows with the same
                                         ' code.
                                         For Each listFukaHError As String In List3
-                                            If listFukaHError = STrChie2(0) Then
-                                                shushiHHHaile = shushiHHHaile & "<TR bgcolor=yellow><TD width=50% style='border:dashed 1px #CCC;'>" & STrChie2(1) & anozenkazei2 & anozenkaza & "</TD><TD style='border:dashed 1px #CCC;'>" & FukaGr2 & strSplitA(12) & "</TD></TR>"
-                                                Fukahaiding = "yes"
+                                            If listFukaHError = SubFields(0) Then
+                                                SubRows = SubRows & "<TR bgcolor=yellow><TD width=50% style='border:dashed 1px #CCC;'>" & SubFields(1) & SubJikaWord & SubTaxRateNote & "</TD><TD style='border:dashed 1px #CCC;'>" & SubGrams & strSplitA(12) & "</TD></TR>"
+                                                SubRowMarked = "yes"
                                             End If
                                         Next
-                                        If Fukahaiding = "no" Then
-                                            shushiHHHaile = shushiHHHaile & "<TR><TD width=50% style='border:dashed 1px #CCC;'>" & STrChie2(1) & anozenkazei2 & anozenkaza & "</TD><TD style='border:dashed 1px #CCC;'>" & FukaGr2 & strSplitA(12) & "</TD></TR>"
+                                        If SubRowMarked = "no" Then
+                                            SubRows = SubRows & "<TR><TD width=50% style='border:dashed 1px #CCC;'>" & SubFields(1) & SubJikaWord & SubTaxRateNote & "</TD><TD style='border:dashed 1px #CCC;'>" & SubGrams & strSplitA(12) & "</TD></TR>"
                                         End If
                                     Next
-                                    shushiHHHaile2 = "<TABLE width=95% cellpadding=3 cellspacing=0 style='border:dashed 1px #CCC;margin-top:4px;margin-left:4%;'><TBODY>" & shushiHHHaile & "</TBODY></TABLE>"
+                                    SubTable = "<TABLE width=95% cellpadding=3 cellspacing=0 style='border:dashed 1px #CCC;margin-top:4px;margin-left:4%;'><TBODY>" & SubRows & "</TBODY></TABLE>"
 
                                 End If
 
@@ -936,38 +936,38 @@ Partial Module Module1
                         End Try
 
                     End If
-                    Dim anozenkaza3 As String = ""
+                    Dim TaxRateNote As String = ""
 
                     ' The tax label is looked up by code only, and the last line with that code
                     ' wins. A code not in the ingredient file gets no label.
                     For Each strFukaList2 As String In strGenList
                         Dim strSplitFZ() As String
                         strSplitFZ = Split(strFukaList2, ",")
-                        If strSplitFZ(0) = STrChie(0) Then
+                        If strSplitFZ(0) = HaigoFields(0) Then
                             If strSplitFZ(30) = "" Then
                                 strSplitFZ(30) = "0.08"
                             End If
 
-                            anozenkaza3 = " <small>(税率" & strSplitFZ(30) * 100 & "%)</small>"
+                            TaxRateNote = " <small>(税率" & strSplitFZ(30) * 100 & "%)</small>"
                         End If
                     Next
 
 
-                    Dim shushiHaile As String = "no"
+                    Dim RowMarked As String = "no"
 
                     ' List1 grows during the loop, so this entry is yellow if its code was not
                     ' found here or at any earlier entry.
                     For Each listHError As String In List1
-                        If listHError = STrChie(0) Then
+                        If listHError = HaigoFields(0) Then
 
                             ' The dough amount is followed by the recipe's unit text from field
                             ' 12.
-                            HaigoShow = HaigoShow & "<TR bgcolor=yellow><TD width=50%>" & STrChie(1) & anozenkazei & anozenkaza3 & "<br>" & shushiHHHaile2 & "</TD><TD valign=top>" & STrChie(2) & strSplitA(12) & "</TD></TR>"
-                            shushiHaile = "yes"
+                            HaigoShow = HaigoShow & "<TR bgcolor=yellow><TD width=50%>" & HaigoFields(1) & JikaWord & TaxRateNote & "<br>" & SubTable & "</TD><TD valign=top>" & HaigoFields(2) & strSplitA(12) & "</TD></TR>"
+                            RowMarked = "yes"
                         End If
                     Next
-                    If shushiHaile = "no" Then
-                        HaigoShow = HaigoShow & "<TR><TD width=50%>" & STrChie(1) & anozenkazei & anozenkaza3 & "<br>" & shushiHHHaile2 & "</TD><TD valign=top>" & STrChie(2) & strSplitA(12) & "</TD></TR>"
+                    If RowMarked = "no" Then
+                        HaigoShow = HaigoShow & "<TR><TD width=50%>" & HaigoFields(1) & JikaWord & TaxRateNote & "<br>" & SubTable & "</TD><TD valign=top>" & HaigoFields(2) & strSplitA(12) & "</TD></TR>"
                     End If
 
 
@@ -990,12 +990,12 @@ Partial Module Module1
             Dim myList2 As ArrayList = New ArrayList()
             For Each itemx As String In Form1.ListBox7.Items
 
-                Dim strhhelp() As String = Split(itemx, ",")
+                Dim RowParts() As String = Split(itemx, ",")
                 ' The leading grams are converted to Double. Non-numeric text throws to the outer
                 ' Catch.
-                Dim vara1 As Double = strhhelp(0)
-                myList2.Add(vara1)
-                myList.Add(strhhelp(1))
+                Dim RowGrams As Double = RowParts(0)
+                myList2.Add(RowGrams)
+                myList.Add(RowParts(1))
             Next
 
 
@@ -1015,23 +1015,23 @@ Partial Module Module1
 
             For i As Integer = 0 To sortArray(0).Length - 1 Step 1
 
-                Dim bunki As String
+                Dim PortionGrams As String
                 ' Field 6 empty or "0" means there is no divided weight, so the per-portion grams
                 ' show 分割重量なし.
                 If strSplitA(6) <> "" And strSplitA(6) <> "0" Then
 
                     ' These are the grams of this ingredient in one divided portion. Example: 250
                     ' g in a 1500 g dough with a 60 g divided weight gives 250 × 60 / 1500 = 10 g.
-                    bunki = sortArray(1)(i) * (strSplitA(6) / HaigoAll)
+                    PortionGrams = sortArray(1)(i) * (strSplitA(6) / HaigoAll)
                 Else
-                    bunki = "分割重量なし"
+                    PortionGrams = "分割重量なし"
                 End If
 
                 Dim strSplitC() As String
                 strSplitC = Split(sortArray(0)(i), "<>")
                 ' A ListBox8 row holds the grams, code, name, 11 per-gram values, the per-portion
                 ' grams, and then the trailing field of the ingredient line.
-                Form1.ListBox8.Items.Add(sortArray(1)(i) & "," & strSplitC(0) & "," & strSplitC(1) & "," & strSplitC(2) & "," & strSplitC(3) & "," & strSplitC(4) & "," & strSplitC(5) & "," & strSplitC(6) & "," & strSplitC(7) & "," & strSplitC(8) & "," & strSplitC(9) & "," & strSplitC(10) & "," & strSplitC(11) & "," & strSplitC(12) & "," & bunki & "," & strSplitC(13))
+                Form1.ListBox8.Items.Add(sortArray(1)(i) & "," & strSplitC(0) & "," & strSplitC(1) & "," & strSplitC(2) & "," & strSplitC(3) & "," & strSplitC(4) & "," & strSplitC(5) & "," & strSplitC(6) & "," & strSplitC(7) & "," & strSplitC(8) & "," & strSplitC(9) & "," & strSplitC(10) & "," & strSplitC(11) & "," & strSplitC(12) & "," & PortionGrams & "," & strSplitC(13))
 
             Next i
 
@@ -1052,7 +1052,7 @@ Partial Module Module1
                     ShowGenka1 = Math.Round(Genka1, 2, MidpointRounding.AwayFromZero)
                     ShowGenka1 = Double.Parse(ShowGenka1)
                     ShowGenka1 = Decimal.Parse(ShowGenka1)
-                    StShowGenka1 = ShowGenka1 & "円" & anozenka & "/1000g"
+                    StShowGenka1 = ShowGenka1 & "円" & TaxNote & "/1000g"
 
                 Else
                     StShowGenka1 = "計算不可(<span title='生地の原材料の配合量がすべて0なので、生地1000g当たりの原価を計算できません。'  style='cursor: help;color:blue;'>ヘルプ</span>)"
@@ -1072,7 +1072,7 @@ Partial Module Module1
                     ShowDai2Genka1 = Math.Round(Dai2Genka1, 2, MidpointRounding.AwayFromZero)
                     ShowDai2Genka1 = Double.Parse(ShowDai2Genka1)
                     ShowDai2Genka1 = Decimal.Parse(ShowDai2Genka1)
-                    StShowDai2Genka1 = ShowDai2Genka1 & "円" & anozenka2 & "/1000g"
+                    StShowDai2Genka1 = ShowDai2Genka1 & "円" & OtherTaxNote & "/1000g"
 
                 Else
                     StShowDai2Genka1 = "計算不可(<span title='生地の原材料の配合量がすべて0なので、生地1000g当たりの原価を計算できません。'  style='cursor: help;color:blue;'>ヘルプ</span>)"
@@ -1247,7 +1247,7 @@ Partial Module Module1
                         ShowGenka2 = Math.Round(Genka2, 2, MidpointRounding.AwayFromZero)
                         ShowGenka2 = Double.Parse(ShowGenka2)
                         ShowGenka2 = Decimal.Parse(ShowGenka2)
-                        StShowGenka2 = ShowGenka2 & "円" & anozenka & "/" & strSplitA(6) & "g"
+                        StShowGenka2 = ShowGenka2 & "円" & TaxNote & "/" & strSplitA(6) & "g"
 
                     Else
                         ' The value is reset to Nothing so that the per-piece total at the filling
@@ -1269,7 +1269,7 @@ Partial Module Module1
                         ShowDai2Genka2 = Math.Round(Dai2Genka2, 2, MidpointRounding.AwayFromZero)
                         ShowDai2Genka2 = Double.Parse(ShowDai2Genka2)
                         ShowDai2Genka2 = Decimal.Parse(ShowDai2Genka2)
-                        StShowDai2Genka2 = ShowDai2Genka2 & "円" & anozenka2 & "/" & strSplitA(6) & "g"
+                        StShowDai2Genka2 = ShowDai2Genka2 & "円" & OtherTaxNote & "/" & strSplitA(6) & "g"
 
                     Else
                         Dai2Genka2 = Nothing
@@ -1525,31 +1525,31 @@ Partial Module Module1
 
         FillHaigoAll = Nothing
         ItemFillHaigoAll = Nothing
-        Dim karifilCycboSurplus As Decimal
-        Dim ZHIKU As Decimal
-        karifilCycboSurplus = Nothing
-        ' ZHIKU starts at the divided weight, or at 0 when none is given. Filling weights are
+        Dim BunkatsuJuryo As Decimal
+        Dim TotalJuryo As Decimal
+        BunkatsuJuryo = Nothing
+        ' TotalJuryo starts at the divided weight, or at 0 when none is given. Filling weights are
         ' added to it below.
         If strSplitA(6) <> "" And strSplitA(6) <> "0" Then
-            karifilCycboSurplus = strSplitA(6)
+            BunkatsuJuryo = strSplitA(6)
         End If
-        ZHIKU = karifilCycboSurplus
-        ItemJuryoEveryWhere = ZHIKU
+        TotalJuryo = BunkatsuJuryo
+        ItemJuryoEveryWhere = TotalJuryo
 
         If strSplitA(10) <> "" Then
 
-            Dim strhhaile() As String = Split(strSplitA(10), "<>")
+            Dim HaigoEntries() As String = Split(strSplitA(10), "<>")
 
 
             IncaseDelledButSomething2 = 0
-            For Each strhhaileVar As String In strhhaile
+            For Each HaigoEntry As String In HaigoEntries
 
-                Dim ThoseStrB As String
-                ThoseStrB = ""
+                Dim EntryFound As String
+                EntryFound = ""
                 PreIngCheck2 = 0
 
-                Dim STrChie() As String
-                STrChie = Split(strhhaileVar, "#")
+                Dim HaigoFields() As String
+                HaigoFields = Split(HaigoEntry, "#")
                 Try
 
                     If My.Computer.FileSystem.FileExists(File) Then
@@ -1560,7 +1560,7 @@ Partial Module Module1
                             Dim strSplit() As String
                             strSplit = Split(IngStrBuff, ",")
 
-                            If strSplit(0) = STrChie(0) AndAlso strSplit(1) = STrChie(1) Then
+                            If strSplit(0) = HaigoFields(0) AndAlso strSplit(1) = HaigoFields(1) Then
 
 
                                 Dim Genka11 As Decimal
@@ -1622,9 +1622,9 @@ Partial Module Module1
                                 ' GB is the filling's grams and ShoushuGB the dough grams they are
                                 ' stated for. A ShoushuGB of 0 makes the divisions below throw,
                                 ' and the Catch of this Try then ends the method.
-                                GB = STrChie(2)
+                                GB = HaigoFields(2)
                                 Dim ShoushuGB As Decimal
-                                ShoushuGB = STrChie(3)
+                                ShoushuGB = HaigoFields(3)
 
 
                                 Dim gramNoGenka As String = ""
@@ -1977,17 +1977,17 @@ Partial Module Module1
                                 ' The filling search has no Exit Do. Every line with the same code
                                 ' and name adds its values again and increments the counters
                                 ' again.
-                                ThoseStrB = "atta2"
+                                EntryFound = "atta2"
                             End If
                         Loop
 
 
                     End If
-                    If ThoseStrB = "" And STrChie(0).Contains("J") = False Then
+                    If EntryFound = "" And HaigoFields(0).Contains("J") = False Then
 
                         ' The deleted row carries field 3 at index 13, so the per-piece grams
                         ' below can still be worked out for it.
-                        Form1.ListBox9.Items.Add(STrChie(2) & "," & STrChie(0) & "<>" & STrChie(1) & "(削除済)<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>" & STrChie(3) & "<>-")
+                        Form1.ListBox9.Items.Add(HaigoFields(2) & "," & HaigoFields(0) & "<>" & HaigoFields(1) & "(削除済)<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>" & HaigoFields(3) & "<>-")
                     End If
 
                     If My.Computer.FileSystem.FileExists(File6) Then
@@ -1998,7 +1998,7 @@ Partial Module Module1
                             Dim strSplit() As String
                             strSplit = Split(IngStrBuff, ",")
 
-                            If strSplit(0) = STrChie(0) AndAlso strSplit(1) = STrChie(1) Then
+                            If strSplit(0) = HaigoFields(0) AndAlso strSplit(1) = HaigoFields(1) Then
 
 
                                 Dim Genka11 As Decimal
@@ -2057,9 +2057,9 @@ Partial Module Module1
 
 
                                 Dim GB As Decimal
-                                GB = STrChie(2)
+                                GB = HaigoFields(2)
                                 Dim ShoushuGB As Decimal
-                                ShoushuGB = STrChie(3)
+                                ShoushuGB = HaigoFields(3)
 
 
                                 Dim gramNoGenka As String = ""
@@ -2359,7 +2359,7 @@ Partial Module Module1
                                 End If
                                 PreIngCheck2 = PreIngCheck2 + 1
                                 IncaseDelledButSomething2 = IncaseDelledButSomething2 + 1
-                                ThoseStrB = "atta2"
+                                EntryFound = "atta2"
                             End If
                         Loop
 
@@ -2369,21 +2369,21 @@ Partial Module Module1
                     ' A filling entry found in neither file still adds its stated grams to
                     ' FillHaigoAll and to the piece weight. The weight shown therefore stays that
                     ' of the recipe as entered.
-                    If ThoseStrB = "" Then
-                        FillHaigoAll = FillHaigoAll + STrChie(2)
+                    If EntryFound = "" Then
+                        FillHaigoAll = FillHaigoAll + HaigoFields(2)
 
                         If strSplitA(6) <> "" Then
                             ' Field 3 of the filling entry is the divisor here. Zero or an empty
                             ' value throws, the Catch of this Try shows the message, and the whole
                             ' calculation stops.
-                            ItemFillHaigoAll = ItemFillHaigoAll + (STrChie(2) * strSplitA(6)) / STrChie(3)
+                            ItemFillHaigoAll = ItemFillHaigoAll + (HaigoFields(2) * strSplitA(6)) / HaigoFields(3)
                         End If
                     End If
-                    If ThoseStrB = "" And STrChie(0).Contains("J") = True Then
+                    If EntryFound = "" And HaigoFields(0).Contains("J") = True Then
 
                         ' As with other deleted filling rows, field 3 sits at index 13 so that the
                         ' per-piece grams can be worked out.
-                        Form1.ListBox9.Items.Add(STrChie(2) & "," & STrChie(0) & "<>" & STrChie(1) & "[" & JikaGenName & "](削除済)<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>" & STrChie(3) & "<>-")
+                        Form1.ListBox9.Items.Add(HaigoFields(2) & "," & HaigoFields(0) & "<>" & HaigoFields(1) & "[" & JikaGenName & "](削除済)<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>" & HaigoFields(3) & "<>-")
 
 
                     End If
@@ -2397,44 +2397,44 @@ Partial Module Module1
                         ' per-portion dough results are already built by now. A filling that was
                         ' not found therefore only blocks the per-piece results further down.
                         IngCheck = IngCheck + 1
-                        If List2.Contains(STrChie(0)) = False Then
-                            List2.Add(STrChie(0))
+                        If List2.Contains(HaigoFields(0)) = False Then
+                            List2.Add(HaigoFields(0))
                         End If
 
 
                     End If
 
-                    Dim anozenkazei As String
-                    If STrChie(0).Contains("J") Then
-                        anozenkazei = JikaAddWord
+                    Dim JikaWord As String
+                    If HaigoFields(0).Contains("J") Then
+                        JikaWord = JikaAddWord
                     Else
-                        anozenkazei = ""
+                        JikaWord = ""
                     End If
-                    Dim shushiHHHaile As String = ""
-                    Dim shushiHHHaile2 As String = ""
-                    If STrChie(0).Contains("J") Then
+                    Dim SubRows As String = ""
+                    Dim SubTable As String = ""
+                    If HaigoFields(0).Contains("J") Then
                         Try
-                            shushiHHHaile = ""
-                            shushiHHHaile2 = ""
+                            SubRows = ""
+                            SubTable = ""
 
                             For Each strFuka As String In strFukaList
 
-                                Dim shusFukaList() As String = Split(strFuka, ",")
-                                If STrChie(0) = shusFukaList(0) Then
-                                    Dim haileB() As String = Split(shusFukaList(5), "<>")
-                                    Dim FukaHaileMkei As Decimal = Nothing
-                                    For Each haileShoshiVar As String In haileB
-                                        Dim bbbb() As String = Split(haileShoshiVar, "#")
-                                        FukaHaileMkei = FukaHaileMkei + bbbb(2)
+                                Dim JikaLineFields() As String = Split(strFuka, ",")
+                                If HaigoFields(0) = JikaLineFields(0) Then
+                                    Dim SubEntries() As String = Split(JikaLineFields(5), "<>")
+                                    Dim SubGramsTotal As Decimal = Nothing
+                                    For Each SubEntry As String In SubEntries
+                                        Dim SubEntryFields() As String = Split(SubEntry, "#")
+                                        SubGramsTotal = SubGramsTotal + SubEntryFields(2)
                                     Next
 
                                     '自家製具材の表示
-                                    For Each haileShoshiVar As String In haileB
-                                        Dim anozenkaza As String = ""
+                                    For Each SubEntry As String In SubEntries
+                                        Dim SubTaxRateNote As String = ""
                                         PreIngCheck2 = 0
 
-                                        Dim STrChie2() As String
-                                        STrChie2 = Split(haileShoshiVar, "#")
+                                        Dim SubFields() As String
+                                        SubFields = Split(SubEntry, "#")
 
                                         If My.Computer.FileSystem.FileExists(File) Then
                                             For Each genLine As String In strGenList
@@ -2450,10 +2450,10 @@ Partial Module Module1
                                                     StrOutputList(30) = "0.08"
                                                 End If
 
-                                                If StrOutputList(0) = STrChie2(0) And StrOutputList(1) = STrChie2(1) Then
+                                                If StrOutputList(0) = SubFields(0) And StrOutputList(1) = SubFields(1) Then
 
                                                     PreIngCheck2 = PreIngCheck2 + 1
-                                                    anozenkaza = " <small>(税率" & StrOutputList(30) * 100 & "%)</small>"
+                                                    SubTaxRateNote = " <small>(税率" & StrOutputList(30) * 100 & "%)</small>"
                                                 End If
                                             Next
 
@@ -2462,42 +2462,42 @@ Partial Module Module1
                                         If PreIngCheck2 = 0 Then
                                             IngCheck2 = IngCheck2 + 1
 
-                                            If List3.Contains(STrChie2(0)) = False Then
-                                                List3.Add(STrChie2(0))
+                                            If List3.Contains(SubFields(0)) = False Then
+                                                List3.Add(SubFields(0))
                                             End If
 
 
                                         End If
-                                        If STrChie2(3) <> "" Then
-                                            shushiHHHaile = shushiHHHaile & "<TR><TD colspan=2 style='border:dashed 1px #CCC;'><B>[" & STrChie2(3) & "]</B></TD></TR>"
+                                        If SubFields(3) <> "" Then
+                                            SubRows = SubRows & "<TR><TD colspan=2 style='border:dashed 1px #CCC;'><B>[" & SubFields(3) & "]</B></TD></TR>"
                                         End If
-                                        Dim anozenkazei2 As String
-                                        If STrChie2(0).Contains("J") Then
-                                            anozenkazei2 = JikaAddWord
+                                        Dim SubJikaWord As String
+                                        If SubFields(0).Contains("J") Then
+                                            SubJikaWord = JikaAddWord
                                         Else
-                                            anozenkazei2 = ""
+                                            SubJikaWord = ""
                                         End If
 
-                                        Dim FukaGr2 As Decimal = Nothing
-                                        FukaGr2 = STrChie2(2) * STrChie(2) / FukaHaileMkei
-                                        FukaGr2 = Math.Round(FukaGr2, 2, MidpointRounding.AwayFromZero)
-                                        FukaGr2 = Double.Parse(FukaGr2)
-                                        FukaGr2 = Decimal.Parse(FukaGr2)
-                                        Dim Fukahaiding As String = "no"
+                                        Dim SubGrams As Decimal = Nothing
+                                        SubGrams = SubFields(2) * HaigoFields(2) / SubGramsTotal
+                                        SubGrams = Math.Round(SubGrams, 2, MidpointRounding.AwayFromZero)
+                                        SubGrams = Double.Parse(SubGrams)
+                                        SubGrams = Decimal.Parse(SubGrams)
+                                        Dim SubRowMarked As String = "no"
 
                                         For Each listFukaHError As String In List3
-                                            If listFukaHError = STrChie2(0) Then
+                                            If listFukaHError = SubFields(0) Then
                                                 ' Sub-ingredient rows under a filling always use "g"
                                                 ' as the unit.
-                                                shushiHHHaile = shushiHHHaile & "<TR bgcolor=yellow><TD width=50% style='border:dashed 1px #CCC;'>" & STrChie2(1) & anozenkazei2 & anozenkaza & "</TD><TD style='border:dashed 1px #CCC;'>" & FukaGr2 & "g</TD></TR>"
-                                                Fukahaiding = "yes"
+                                                SubRows = SubRows & "<TR bgcolor=yellow><TD width=50% style='border:dashed 1px #CCC;'>" & SubFields(1) & SubJikaWord & SubTaxRateNote & "</TD><TD style='border:dashed 1px #CCC;'>" & SubGrams & "g</TD></TR>"
+                                                SubRowMarked = "yes"
                                             End If
                                         Next
-                                        If Fukahaiding = "no" Then
-                                            shushiHHHaile = shushiHHHaile & "<TR><TD width=50% style='border:dashed 1px #CCC;'>" & STrChie2(1) & anozenkazei2 & anozenkaza & "</TD><TD style='border:dashed 1px #CCC;'>" & FukaGr2 & "g</TD></TR>"
+                                        If SubRowMarked = "no" Then
+                                            SubRows = SubRows & "<TR><TD width=50% style='border:dashed 1px #CCC;'>" & SubFields(1) & SubJikaWord & SubTaxRateNote & "</TD><TD style='border:dashed 1px #CCC;'>" & SubGrams & "g</TD></TR>"
                                         End If
                                     Next
-                                    shushiHHHaile2 = "<TABLE width=95% cellpadding=3 cellspacing=0 style='border:dashed 1px #CCC;margin-top:4px;margin-left:4%;'><TBODY>" & shushiHHHaile & "</TBODY></TABLE>"
+                                    SubTable = "<TABLE width=95% cellpadding=3 cellspacing=0 style='border:dashed 1px #CCC;margin-top:4px;margin-left:4%;'><TBODY>" & SubRows & "</TBODY></TABLE>"
                                 End If
 
                             Next
@@ -2510,34 +2510,34 @@ Partial Module Module1
                             FileClose(15)
                         End Try
                     End If
-                    Dim anozenkaza3 As String = ""
+                    Dim TaxRateNote As String = ""
 
                     For Each strFukaList2 As String In strGenList
                         Dim strSplitFZ() As String
                         strSplitFZ = Split(strFukaList2, ",")
-                        If strSplitFZ(0) = STrChie(0) Then
+                        If strSplitFZ(0) = HaigoFields(0) Then
                             If strSplitFZ(30) = "" Then
                                 strSplitFZ(30) = "0.08"
                             End If
 
-                            anozenkaza3 = " <small>(税率" & strSplitFZ(30) * 100 & "%)</small>"
+                            TaxRateNote = " <small>(税率" & strSplitFZ(30) * 100 & "%)</small>"
                         End If
                     Next
-                    Dim shushiHaile2HHError2 As String = "no"
+                    Dim FillRowMarked As String = "no"
                     For Each listHError2 As String In List2
 
-                        If listHError2 = STrChie(0) Then
+                        If listHError2 = HaigoFields(0) Then
 
                             ' A filling amount is shown as grams of filling per grams of dough,
                             ' for example 20g/生地60g.
-                            Haigo2Show = Haigo2Show & "<TR bgcolor=yellow><TD width=50%>" & STrChie(1) & anozenkazei & anozenkaza3 & "<br>" & shushiHHHaile2 & "</TD><TD valign=top>" & STrChie(2) & "g/生地" & STrChie(3) & "g</TD></TR>"
-                            shushiHaile2HHError2 = "yes"
+                            Haigo2Show = Haigo2Show & "<TR bgcolor=yellow><TD width=50%>" & HaigoFields(1) & JikaWord & TaxRateNote & "<br>" & SubTable & "</TD><TD valign=top>" & HaigoFields(2) & "g/生地" & HaigoFields(3) & "g</TD></TR>"
+                            FillRowMarked = "yes"
                         End If
 
                     Next
-                    If shushiHaile2HHError2 = "no" Then
+                    If FillRowMarked = "no" Then
 
-                        Haigo2Show = Haigo2Show & "<TR><TD width=50%>" & STrChie(1) & anozenkazei & anozenkaza3 & "<br>" & shushiHHHaile2 & "</TD><TD valign=top>" & STrChie(2) & "g/生地" & STrChie(3) & "g</TD></TR>"
+                        Haigo2Show = Haigo2Show & "<TR><TD width=50%>" & HaigoFields(1) & JikaWord & TaxRateNote & "<br>" & SubTable & "</TD><TD valign=top>" & HaigoFields(2) & "g/生地" & HaigoFields(3) & "g</TD></TR>"
 
                     End If
 
@@ -2554,10 +2554,10 @@ Partial Module Module1
             Dim myList3 As ArrayList = New ArrayList()
             Dim myList4 As ArrayList = New ArrayList()
             For Each itemx As String In Form1.ListBox9.Items
-                Dim strhhelp() As String = Split(itemx, ",")
-                Dim vara3 As Double = strhhelp(0)
-                myList4.Add(vara3)
-                myList3.Add(strhhelp(1))
+                Dim RowParts() As String = Split(itemx, ",")
+                Dim FillRowGrams As Double = RowParts(0)
+                myList4.Add(FillRowGrams)
+                myList3.Add(RowParts(1))
             Next
 
 
@@ -2574,16 +2574,16 @@ Partial Module Module1
 
             For j As Integer = 0 To array2(0).Length - 1 Step 1
 
-                Dim strsplu() As String = Split(array2(0)(j), "<>")
-                Dim bunki2 As String
+                Dim FillRowFields() As String = Split(array2(0)(j), "<>")
+                Dim FillPortionGrams As String
                 If strSplitA(6) <> "" And strSplitA(6) <> "0" Then
 
-                    ' strsplu(13) is the dough weight the filling is stated for. Example: 20 g per
+                    ' FillRowFields(13) is the dough weight the filling is stated for. Example: 20 g per
                     ' 60 g of dough with a 90 g divided weight gives 20 × 90 / 60 = 30 g per
                     ' piece.
-                    bunki2 = array2(1)(j) * (strSplitA(6) / strsplu(13))
+                    FillPortionGrams = array2(1)(j) * (strSplitA(6) / FillRowFields(13))
                 Else
-                    bunki2 = "分割重量なし"
+                    FillPortionGrams = "分割重量なし"
                 End If
 
 
@@ -2591,7 +2591,7 @@ Partial Module Module1
                 strSplitC = Split(array2(0)(j), "<>")
                 ' A ListBox10 row leaves out index 13 and puts the per-piece grams before the
                 ' trailing field, the same layout as ListBox8.
-                Form1.ListBox10.Items.Add(array2(1)(j) & "," & strSplitC(0) & "," & strSplitC(1) & "," & strSplitC(2) & "," & strSplitC(3) & "," & strSplitC(4) & "," & strSplitC(5) & "," & strSplitC(6) & "," & strSplitC(7) & "," & strSplitC(8) & "," & strSplitC(9) & "," & strSplitC(10) & "," & strSplitC(11) & "," & strSplitC(12) & "," & bunki2 & "," & strSplitC(14))
+                Form1.ListBox10.Items.Add(array2(1)(j) & "," & strSplitC(0) & "," & strSplitC(1) & "," & strSplitC(2) & "," & strSplitC(3) & "," & strSplitC(4) & "," & strSplitC(5) & "," & strSplitC(6) & "," & strSplitC(7) & "," & strSplitC(8) & "," & strSplitC(9) & "," & strSplitC(10) & "," & strSplitC(11) & "," & strSplitC(12) & "," & FillPortionGrams & "," & strSplitC(14))
 
             Next j
 
@@ -2609,13 +2609,13 @@ Partial Module Module1
                 ' weight.
                 ItemFillHaigoAll = Math.Round(ItemFillHaigoAll, 2, MidpointRounding.AwayFromZero)
 
-                ZHIKU = ZHIKU + ItemFillHaigoAll
+                TotalJuryo = TotalJuryo + ItemFillHaigoAll
 
             End If
             ' Example: a 60 g divided weight plus 30 g of filling with field 16 = 90 gives 90 × 90
             ' / 100 = 81 g. With field 16 = 100 the weight is unchanged.
-            ZHIKU = ZHIKU * (strSplitA(16) / 100)
-            ItemJuryoEveryWhere = ZHIKU
+            TotalJuryo = TotalJuryo * (strSplitA(16) / 100)
+            ItemJuryoEveryWhere = TotalJuryo
             If strSplitA(6) <> "" And strSplitA(6) <> "0" Then
 
 
@@ -2626,11 +2626,11 @@ Partial Module Module1
                     ' With a zero dough total, the per-piece figure comes from fillings only, and
                     ' the label says so instead of giving the weight.
                     If HaigoAll <> 0 Then
-                        StShowGenka22 = ShowGenka22 & "円" & anozenka & "/1個(重量" & ZHIKU & "g)"
+                        StShowGenka22 = ShowGenka22 & "円" & TaxNote & "/1個(重量" & TotalJuryo & "g)"
 
                     Else
 
-                        StShowGenka22 = ShowGenka22 & "円" & anozenka & "/1個(フィリング等のみの数字です)"
+                        StShowGenka22 = ShowGenka22 & "円" & TaxNote & "/1個(フィリング等のみの数字です)"
                     End If
 
                     ' If the selling price in field 11 is empty or "0", the cost ratio cannot be
@@ -2644,9 +2644,9 @@ Partial Module Module1
                         ShowGenkaRitsu = Double.Parse(ShowGenkaRitsu)
                         ShowGenkaRitsu = Decimal.Parse(ShowGenkaRitsu)
                         If HaigoAll <> 0 Then
-                            StShowGenkaRitsu = ShowGenkaRitsu & "%" & anozenka & "/1個(重量" & ZHIKU & "g)"
+                            StShowGenkaRitsu = ShowGenkaRitsu & "%" & TaxNote & "/1個(重量" & TotalJuryo & "g)"
                         Else
-                            StShowGenkaRitsu = ShowGenkaRitsu & "%" & anozenka & "/1個(フィリング等のみの数字です)"
+                            StShowGenkaRitsu = ShowGenkaRitsu & "%" & TaxNote & "/1個(フィリング等のみの数字です)"
                         End If
 
                     Else
@@ -2666,10 +2666,10 @@ Partial Module Module1
                     ShowDai2Genka22 = Double.Parse(ShowDai2Genka22)
                     ShowDai2Genka22 = Decimal.Parse(ShowDai2Genka22)
                     If HaigoAll <> 0 Then
-                        StShowDai2Genka22 = ShowDai2Genka22 & "円" & anozenka2 & "/1個(重量" & ZHIKU & "g)"
+                        StShowDai2Genka22 = ShowDai2Genka22 & "円" & OtherTaxNote & "/1個(重量" & TotalJuryo & "g)"
 
                     Else
-                        StShowDai2Genka22 = ShowDai2Genka22 & "円" & anozenka2 & "/1個(フィリング等のみの数字です)"
+                        StShowDai2Genka22 = ShowDai2Genka22 & "円" & OtherTaxNote & "/1個(フィリング等のみの数字です)"
 
                     End If
 
@@ -2686,10 +2686,10 @@ Partial Module Module1
 
                         If HaigoAll <> 0 Then
 
-                            StShowDai2GenkaRitsu = ShowDai2GenkaRitsu & "%" & anozenka2 & "/1個(重量" & ZHIKU & "g)"
+                            StShowDai2GenkaRitsu = ShowDai2GenkaRitsu & "%" & OtherTaxNote & "/1個(重量" & TotalJuryo & "g)"
                         Else
 
-                            StShowDai2GenkaRitsu = ShowDai2GenkaRitsu & "%" & anozenka2 & "/1個(フィリング等のみの数字です)"
+                            StShowDai2GenkaRitsu = ShowDai2GenkaRitsu & "%" & OtherTaxNote & "/1個(フィリング等のみの数字です)"
                         End If
                     Else
 
@@ -2711,7 +2711,7 @@ Partial Module Module1
                     ShowCalory22 = Decimal.Parse(ShowCalory22)
                     If HaigoAll <> 0 Then
 
-                        StShowCalory22 = ShowCalory22 & "kcal/1個(重量" & ZHIKU & "g)"
+                        StShowCalory22 = ShowCalory22 & "kcal/1個(重量" & TotalJuryo & "g)"
                     Else
                         StShowCalory22 = ShowCalory22 & "kcal/1個(フィリング等のみの数字です)"
                     End If
@@ -2728,7 +2728,7 @@ Partial Module Module1
                     ShowFat22 = Double.Parse(ShowFat22)
                     ShowFat22 = Decimal.Parse(ShowFat22)
                     If HaigoAll <> 0 Then
-                        StShowFat22 = ShowFat22 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowFat22 = ShowFat22 & "g/1個(重量" & TotalJuryo & "g)"
 
                     Else
                         StShowFat22 = ShowFat22 & "g/1個(フィリング等のみの数字です)"
@@ -2744,7 +2744,7 @@ Partial Module Module1
                     ShowSeni22 = Double.Parse(ShowSeni22)
                     ShowSeni22 = Decimal.Parse(ShowSeni22)
                     If HaigoAll <> 0 Then
-                        StShowSeni22 = ShowSeni22 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowSeni22 = ShowSeni22 & "g/1個(重量" & TotalJuryo & "g)"
 
                     Else
                         StShowSeni22 = ShowSeni22 & "g/1個(フィリング等のみの数字です)"
@@ -2759,7 +2759,7 @@ Partial Module Module1
                     ShowShio22 = Double.Parse(ShowShio22)
                     ShowShio22 = Decimal.Parse(ShowShio22)
                     If HaigoAll <> 0 Then
-                        StShowShio22 = ShowShio22 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowShio22 = ShowShio22 & "g/1個(重量" & TotalJuryo & "g)"
 
                     Else
                         StShowShio22 = ShowShio22 & "g/1個(フィリング等のみの数字です)"
@@ -2776,7 +2776,7 @@ Partial Module Module1
                     ShowTanpaku22 = Double.Parse(ShowTanpaku22)
                     ShowTanpaku22 = Decimal.Parse(ShowTanpaku22)
                     If HaigoAll <> 0 Then
-                        StShowTanpaku22 = ShowTanpaku22 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowTanpaku22 = ShowTanpaku22 & "g/1個(重量" & TotalJuryo & "g)"
 
                     Else
                         StShowTanpaku22 = ShowTanpaku22 & "g/1個(フィリング等のみの数字です)"
@@ -2792,7 +2792,7 @@ Partial Module Module1
                     ShowTansui22 = Double.Parse(ShowTansui22)
                     ShowTansui22 = Decimal.Parse(ShowTansui22)
                     If HaigoAll <> 0 Then
-                        StShowTansui22 = ShowTansui22 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowTansui22 = ShowTansui22 & "g/1個(重量" & TotalJuryo & "g)"
 
 
                     Else
@@ -2808,7 +2808,7 @@ Partial Module Module1
                     ShowYobi122 = Double.Parse(ShowYobi122)
                     ShowYobi122 = Decimal.Parse(ShowYobi122)
                     If HaigoAll <> 0 Then
-                        StShowYobi122 = ShowYobi122 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowYobi122 = ShowYobi122 & "g/1個(重量" & TotalJuryo & "g)"
 
                     Else
                         StShowYobi122 = ShowYobi122 & "g/1個(フィリング等のみの数字です)"
@@ -2826,7 +2826,7 @@ Partial Module Module1
                     ShowYobi222 = Double.Parse(ShowYobi222)
                     ShowYobi222 = Decimal.Parse(ShowYobi222)
                     If HaigoAll <> 0 Then
-                        StShowYobi222 = ShowYobi222 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowYobi222 = ShowYobi222 & "g/1個(重量" & TotalJuryo & "g)"
 
                     Else
                         StShowYobi222 = ShowYobi222 & "g/1個(フィリング等のみの数字です)"
@@ -2843,7 +2843,7 @@ Partial Module Module1
                     ShowYobi322 = Double.Parse(ShowYobi322)
                     ShowYobi322 = Decimal.Parse(ShowYobi322)
                     If HaigoAll <> 0 Then
-                        StShowYobi322 = ShowYobi322 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowYobi322 = ShowYobi322 & "g/1個(重量" & TotalJuryo & "g)"
 
 
                     Else
@@ -2878,10 +2878,10 @@ Partial Module Module1
 
             ''フィル除外ここから
 
-            ZHIKU = ZHIKU * (strSplitA(16) / 100)
+            TotalJuryo = TotalJuryo * (strSplitA(16) / 100)
             ' With no fillings, the piece weight is the divided weight times field 16 as a
             ' percentage. Example: 60 g at 90 gives 54 g.
-            ItemJuryoEveryWhere = ZHIKU
+            ItemJuryoEveryWhere = TotalJuryo
 
             If strSplitA(6) <> "" And strSplitA(6) <> "0" Then
 
@@ -2892,8 +2892,8 @@ Partial Module Module1
 
                     If PreGen = 0 And IngCheck = 0 Then
                         ' Without fillings, the per-piece figures reuse the rounded per-portion
-                        ' values, labelled with ZHIKU.
-                        StShowGenka22 = ShowGenka2 & "円" & anozenka & "/1個(重量" & ZHIKU & "g)"
+                        ' values, labelled with TotalJuryo.
+                        StShowGenka22 = ShowGenka2 & "円" & TaxNote & "/1個(重量" & TotalJuryo & "g)"
                         ShowGenka22 = ShowGenka2
                         If strSplitA(11) <> "" And strSplitA(11) <> "0" Then
 
@@ -2903,7 +2903,7 @@ Partial Module Module1
                             ShowGenkaRitsu = Double.Parse(ShowGenkaRitsu)
                             ShowGenkaRitsu = Decimal.Parse(ShowGenkaRitsu)
 
-                            StShowGenkaRitsu = ShowGenkaRitsu & "%" & anozenka & "/1個(重量" & ZHIKU & "g)"
+                            StShowGenkaRitsu = ShowGenkaRitsu & "%" & TaxNote & "/1個(重量" & TotalJuryo & "g)"
 
                         Else
 
@@ -2920,7 +2920,7 @@ Partial Module Module1
 
 
                     If PreFuka = 0 And IngCheck = 0 Then
-                        StShowDai2Genka22 = ShowDai2Genka2 & "円" & anozenka2 & "/1個(重量" & ZHIKU & "g)"
+                        StShowDai2Genka22 = ShowDai2Genka2 & "円" & OtherTaxNote & "/1個(重量" & TotalJuryo & "g)"
                         ShowDai2Genka22 = ShowDai2Genka2
 
                         If strSplitA(11) <> "" And strSplitA(11) <> "0" Then
@@ -2932,7 +2932,7 @@ Partial Module Module1
                             ShowDai2GenkaRitsu = Decimal.Parse(ShowDai2GenkaRitsu)
 
 
-                            StShowDai2GenkaRitsu = ShowDai2GenkaRitsu & "%" & anozenka2 & "/1個(重量" & ZHIKU & "g)"
+                            StShowDai2GenkaRitsu = ShowDai2GenkaRitsu & "%" & OtherTaxNote & "/1個(重量" & TotalJuryo & "g)"
 
                         Else
 
@@ -2947,7 +2947,7 @@ Partial Module Module1
                     End If
 
                     If PreCalory = 0 And IngCheck = 0 Then
-                        StShowCalory22 = ShowCalory2 & "kcal/1個(重量" & ZHIKU & "g)"
+                        StShowCalory22 = ShowCalory2 & "kcal/1個(重量" & TotalJuryo & "g)"
                         ShowCalory22 = ShowCalory2
 
                     Else
@@ -2959,7 +2959,7 @@ Partial Module Module1
                     If PreFat = 0 And IngCheck = 0 Then
 
 
-                        StShowFat22 = ShowFat2 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowFat22 = ShowFat2 & "g/1個(重量" & TotalJuryo & "g)"
                         ShowFat22 = ShowFat2
 
 
@@ -2969,7 +2969,7 @@ Partial Module Module1
 
 
                     If PreSeni = 0 And IngCheck = 0 Then
-                        StShowSeni22 = ShowSeni2 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowSeni22 = ShowSeni2 & "g/1個(重量" & TotalJuryo & "g)"
                         ShowSeni22 = ShowSeni2
 
                     Else
@@ -2978,7 +2978,7 @@ Partial Module Module1
 
 
                     If PreEN = 0 And IngCheck = 0 Then
-                        StShowShio22 = ShowShio2 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowShio22 = ShowShio2 & "g/1個(重量" & TotalJuryo & "g)"
                         ShowShio22 = ShowShio2
 
                     Else
@@ -2988,7 +2988,7 @@ Partial Module Module1
 
                     If PreTP = 0 And IngCheck = 0 Then
 
-                        StShowTanpaku22 = ShowTanpaku2 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowTanpaku22 = ShowTanpaku2 & "g/1個(重量" & TotalJuryo & "g)"
                         ShowTanpaku22 = ShowTanpaku2
 
 
@@ -2998,7 +2998,7 @@ Partial Module Module1
 
                     If PreTK = 0 And IngCheck = 0 Then
 
-                        StShowTansui22 = ShowTansui2 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowTansui22 = ShowTansui2 & "g/1個(重量" & TotalJuryo & "g)"
                         ShowTansui22 = ShowTansui2
 
 
@@ -3008,7 +3008,7 @@ Partial Module Module1
 
 
                     If PreY1 = 0 And IngCheck = 0 Then
-                        StShowYobi122 = ShowYobi12 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowYobi122 = ShowYobi12 & "g/1個(重量" & TotalJuryo & "g)"
                         ShowYobi122 = ShowYobi12
                     Else
                         StShowYobi122 = "計算不可(<span title='予備項目1の量が未入力か削除された原材料があるので、予備項目1の量が計算できません'  style='cursor: help;color:blue;'>ヘルプ</span>)"
@@ -3016,7 +3016,7 @@ Partial Module Module1
                     End If
 
                     If PreY2 = 0 And IngCheck = 0 Then
-                        StShowYobi222 = ShowYobi22 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowYobi222 = ShowYobi22 & "g/1個(重量" & TotalJuryo & "g)"
                         ShowYobi222 = ShowYobi22
                     Else
                         StShowYobi222 = "計算不可(<span title='予備項目2の量が未入力か削除された原材料があるので、予備項目2の量が計算できません。'  style='cursor: help;color:blue;'>ヘルプ</span>)"
@@ -3026,7 +3026,7 @@ Partial Module Module1
 
                     If PreY3 = 0 And IngCheck = 0 Then
 
-                        StShowYobi322 = ShowYobi32 & "g/1個(重量" & ZHIKU & "g)"
+                        StShowYobi322 = ShowYobi32 & "g/1個(重量" & TotalJuryo & "g)"
                         ShowYobi322 = ShowYobi32
 
                     Else

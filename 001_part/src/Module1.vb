@@ -349,15 +349,15 @@ Partial Module Module1
             ' Entries from ListBox3 come first, then those from ListBox5. The search list order
             ' follows that grouping, not the file order.
             For Each item In Form1.ListBox3.Items
-                Dim budgerigar As String() = Split(item, ",")
+                Dim Fields As String() = Split(item, ",")
                 ' Indexes 1 and 2 drop the leading field 2 again. "C,A,B" and ",A,B" both give
                 ' "A,B", the first two fields of the file line.
-                Form1.ListBox1.Items.Add(budgerigar(1) & "," & budgerigar(2))
+                Form1.ListBox1.Items.Add(Fields(1) & "," & Fields(2))
             Next
 
             For Each item In Form1.ListBox5.Items
-                Dim budgerigar As String() = Split(item, ",")
-                Form1.ListBox1.Items.Add(budgerigar(1) & "," & budgerigar(2))
+                Dim Fields As String() = Split(item, ",")
+                Form1.ListBox1.Items.Add(Fields(1) & "," & Fields(2))
             Next
         Catch ex As Exception
             MsgBox(ex.Message)
