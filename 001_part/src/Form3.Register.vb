@@ -854,9 +854,7 @@ Partial Public Class Form3
                         Do Until EOF(1)
                             StrBuff2 = LineInput(1)
                             Dim s As String() = Split(StrBuff2, ",")
-                            Dim ss = CInt(s(0))
-                            Dim sss = ss + 1
-                            ID2 = sss
+                            ID2 = CInt(s(0)) + 1
                         Loop
                     End If
                 Catch ex As Exception

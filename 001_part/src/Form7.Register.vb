@@ -782,80 +782,80 @@ Partial Public Class Form7
             ' and the Catch at the end of this block shows the message and ends the registration
             ' before any file is opened.
             If TextBox5.Text <> "" Then
-                Dim CheCkRyo1 As Double = TextBox5.Text
+                Dim CheckRyo1 As Double = TextBox5.Text
             End If
 
             If TextBox6.Text <> "" Then
-                Dim CheCkRyo2 As Double = TextBox6.Text
+                Dim CheckRyo2 As Double = TextBox6.Text
             End If
 
             If TextBox7.Text <> "" Then
-                Dim CheCkRyo3 As Double = TextBox7.Text
+                Dim CheckRyo3 As Double = TextBox7.Text
             End If
 
             If TextBox8.Text <> "" Then
-                Dim CheCkRyo4 As Double = TextBox8.Text
+                Dim CheckRyo4 As Double = TextBox8.Text
             End If
             If TextBox9.Text <> "" Then
-                Dim CheCkRyo5 As Double = TextBox9.Text
+                Dim CheckRyo5 As Double = TextBox9.Text
             End If
 
             If TextBox10.Text <> "" Then
-                Dim CheCkRyo6 As Double = TextBox10.Text
+                Dim CheckRyo6 As Double = TextBox10.Text
             End If
 
             If TextBox11.Text <> "" Then
-                Dim CheCkRyo7 As Double = TextBox11.Text
+                Dim CheckRyo7 As Double = TextBox11.Text
             End If
 
             If TextBox12.Text <> "" Then
-                Dim CheCkRyo8 As Double = TextBox12.Text
+                Dim CheckRyo8 As Double = TextBox12.Text
             End If
 
             If TextBox13.Text <> "" Then
-                Dim CheCkRyo9 As Double = TextBox13.Text
+                Dim CheckRyo9 As Double = TextBox13.Text
             End If
 
             If TextBox14.Text <> "" Then
-                Dim CheCkRyo10 As Double = TextBox14.Text
+                Dim CheckRyo10 As Double = TextBox14.Text
             End If
             If TextBox15.Text <> "" Then
-                Dim CheCkRyo11 As Double = TextBox15.Text
+                Dim CheckRyo11 As Double = TextBox15.Text
             End If
 
             If TextBox16.Text <> "" Then
-                Dim CheCkRyo12 As Double = TextBox16.Text
+                Dim CheckRyo12 As Double = TextBox16.Text
             End If
 
             If TextBox17.Text <> "" Then
-                Dim CheCkRyo13 As Double = TextBox17.Text
+                Dim CheckRyo13 As Double = TextBox17.Text
             End If
 
             If TextBox18.Text <> "" Then
-                Dim CheCkRyo14 As Double = TextBox18.Text
+                Dim CheckRyo14 As Double = TextBox18.Text
             End If
 
             If TextBox19.Text <> "" Then
-                Dim CheCkRyo15 As Double = TextBox19.Text
+                Dim CheckRyo15 As Double = TextBox19.Text
             End If
 
             If TextBox19_1.Text <> "" Then
-                Dim CheCkRyo16 As Double = TextBox19_1.Text
+                Dim CheckRyo16 As Double = TextBox19_1.Text
             End If
             If TextBox19_2.Text <> "" Then
-                Dim CheCkRyo17 As Double = TextBox19_2.Text
+                Dim CheckRyo17 As Double = TextBox19_2.Text
             End If
 
             If TextBox19_3.Text <> "" Then
-                Dim CheCkRyo18 As Double = TextBox19_3.Text
+                Dim CheckRyo18 As Double = TextBox19_3.Text
             End If
 
             If TextBox19_4.Text <> "" Then
-                Dim CheCkRyo19 As Double = TextBox19_4.Text
+                Dim CheckRyo19 As Double = TextBox19_4.Text
             End If
 
             If TextBox19_5.Text <> "" Then
-                Dim CheCkRyo20 As Double = TextBox19_5.Text
+                Dim CheckRyo20 As Double = TextBox19_5.Text
             End If
 
             If TextBox20.Text <> "" Then
@@ -1019,8 +1019,8 @@ Partial Public Class Form7
                         ' starts with "41," then ID2 becomes 42. The field is converted to
                         ' Integer, so a first field that is not a whole number throws, and the
                         ' Catch below ends the registration before anything is written.
-                        Dim YAG As Integer = Split(StrBuff2, ",")(0)
-                        ID2 = YAG + 1
+                        Dim LastId As Integer = Split(StrBuff2, ",")(0)
+                        ID2 = LastId + 1
                     Loop
                 Catch ex As Exception
                     MsgBox(ex.Message)
@@ -1341,69 +1341,69 @@ Partial Public Class Form7
         End Try
 
         Try
-            Dim ShokuSeikatsuGengou As String = ""
-            Dim ShokuSeikatsuFuzokuhin As String = ""
-            Dim IsSeikatsuFuzokuhin As String = ""
+            Dim ImageWidthText As String = ""
+            Dim ImageHeightText As String = ""
+            Dim ImageExtText As String = ""
 
             ' TextBox25 takes precedence over TextBox54. When both are empty, fields 7 to 9 stay
             ' blank and no image is copied.
             If TextBox25.Text <> "" Then
-                ShokuSeikatsuGengou = TextBox22.Text
-                ShokuSeikatsuFuzokuhin = TextBox23.Text
-                IsSeikatsuFuzokuhin = TextBox24.Text
+                ImageWidthText = TextBox22.Text
+                ImageHeightText = TextBox23.Text
+                ImageExtText = TextBox24.Text
             ElseIf TextBox54.Text <> "" Then
-                ShokuSeikatsuGengou = TextBox51.Text
-                ShokuSeikatsuFuzokuhin = TextBox52.Text
-                IsSeikatsuFuzokuhin = TextBox53.Text
+                ImageWidthText = TextBox51.Text
+                ImageHeightText = TextBox52.Text
+                ImageExtText = TextBox53.Text
             End If
 
 
             Dim zei As Decimal = 0
-            Dim KOMI As String = ""
+            Dim newshouhizeiritsu As String = ""
 
             ' zei is a Decimal fraction: 0.1 for 10% and 0.08 for 8%. Only these two exact combo
-            ' texts are recognised. Any other text leaves zei at 0 and KOMI empty, so field 18 is
-            ' blank. KOMI holds the fraction as text, such as "0.08", not the percent label.
+            ' texts are recognised. Any other text leaves zei at 0 and newshouhizeiritsu empty, so field 18 is
+            ' blank. newshouhizeiritsu holds the fraction as text, such as "0.08", not the percent label.
             If ComboBox30.Text = "10%" Then
                 zei = 1 / 10
-                KOMI = zei
+                newshouhizeiritsu = zei
             ElseIf ComboBox30.Text = "8%" Then
                 zei = 8 / 100
-                KOMI = zei
+                newshouhizeiritsu = zei
             End If
 
-            Dim Shizei As Decimal = 0
-            Dim MARUUHIKI As Decimal = 0
-            Dim ZeikomiSIre As String = ""
+            Dim DerivedPrice As Decimal = 0
+            Dim RoundedPrice As Decimal = 0
+            Dim DerivedPriceText As String = ""
 
             ' With Config1 set to 税抜き or empty, the entered price is taken as excluding tax and
             ' the stored price adds the tax: 1000 at 10% gives 1100. With 税込み, the entered price
             ' includes tax and the stored price removes it: 1000 at 10% gives 909.0909…, rounded
-            ' below to 909.09. Any other Config1 value leaves Shizei at 0. With no recognised
+            ' below to 909.09. Any other Config1 value leaves DerivedPrice at 0. With no recognised
             ' rate, zei is 0 and the price passes through unchanged.
             If TextBox26.Text <> "" Then
                 If Config1 = "税抜き" Or Config1 = "" Then
-                    Shizei = CDbl(TextBox26.Text) + CDbl(TextBox26.Text) * CDbl(zei)
+                    DerivedPrice = CDbl(TextBox26.Text) + CDbl(TextBox26.Text) * CDbl(zei)
                 ElseIf Config1 = "税込み" Then
-                    Shizei = CDbl(TextBox26.Text) / CDbl(zei + 1)
+                    DerivedPrice = CDbl(TextBox26.Text) / CDbl(zei + 1)
                 End If
                 ' Rounds to two decimal places, halves away from zero. Example: 1000 at 8% with
                 ' tax included gives 925.925…, which becomes 925.93; a value of 0.125 would become
                 ' 0.13, not 0.12.
-                MARUUHIKI = Math.Round(Shizei, 2, MidpointRounding.AwayFromZero)
+                RoundedPrice = Math.Round(DerivedPrice, 2, MidpointRounding.AwayFromZero)
                 ' The value goes to text and back, once as Double and once as Decimal. CStr and
                 ' Parse both use the current culture, so the round trip keeps the same number. The
                 ' final Decimal becomes the text stored in field 17.
-                MARUUHIKI = Double.Parse(CStr(MARUUHIKI))
-                MARUUHIKI = Decimal.Parse(CStr(MARUUHIKI))
-                ' ZeikomiSIre is empty when no price is given, so field 17 is blank for products
+                RoundedPrice = Double.Parse(CStr(RoundedPrice))
+                RoundedPrice = Decimal.Parse(CStr(RoundedPrice))
+                ' DerivedPriceText is empty when no price is given, so field 17 is blank for products
                 ' without a price.
-                ZeikomiSIre = MARUUHIKI
+                DerivedPriceText = RoundedPrice
             Else
-                ZeikomiSIre = ""
+                DerivedPriceText = ""
             End If
 
-            Dim SaidaiType As String = ""
+            Dim FoodLabel As String = ""
 
             ' Same line-break handling as the four boxes above. These boxes go into field 19.
             TextBox59.Text = Replace(TextBox59.Text, vbCrLf, "<br>")
@@ -1416,7 +1416,7 @@ Partial Public Class Form7
 
             ' Seven boxes joined with <> plus a trailing <>, which gives eight parts when split,
             ' the last one empty. The whole block is field 19.
-            SaidaiType = TextBox58.Text & "<>" & TextBox59.Text & "<>" & TextBox60.Text & "<>" & TextBox61.Text & "<>" & TextBox62.Text & "<>" & TextBox63.Text & "<>" & TextBox64.Text & "<>"
+            FoodLabel = TextBox58.Text & "<>" & TextBox59.Text & "<>" & TextBox60.Text & "<>" & TextBox61.Text & "<>" & TextBox62.Text & "<>" & TextBox63.Text & "<>" & TextBox64.Text & "<>"
 
             ' File number 2 is closed in the Finally below, both on success and on error. Append
             ' adds the line at the end, so earlier records are never rewritten.
@@ -1429,7 +1429,7 @@ Partial Public Class Form7
             ' and 27 the fixed text 削除厳禁. Readers find fields by position, so inserting or moving
             ' a field shifts every later one. This is why commas in every free-text box were
             ' turned into full-width commas above.
-            PrintLine(2, ID2 & "," & TextBox1.Text & "," & TextBox2.Text & "," & TextBox3.Text & "," & TextBox4.Text & "," & Haigo & "," & TextBox20.Text & "," & ShokuSeikatsuGengou & "," & ShokuSeikatsuFuzokuhin & "," & IsSeikatsuFuzokuhin & "," & Haigo2 & "," & TextBox26.Text & "," & PERORG & "," & ComboBox29.Text & "," & TextBox55.Text & "," & TextBox56.Text & "," & TextBox57.Text & "," & ZeikomiSIre & "," & KOMI & "," & SaidaiType & "," & "," & "," & "," & "," & "," & "," & "," & "削除厳禁")
+            PrintLine(2, ID2 & "," & TextBox1.Text & "," & TextBox2.Text & "," & TextBox3.Text & "," & TextBox4.Text & "," & Haigo & "," & TextBox20.Text & "," & ImageWidthText & "," & ImageHeightText & "," & ImageExtText & "," & Haigo2 & "," & TextBox26.Text & "," & PERORG & "," & ComboBox29.Text & "," & TextBox55.Text & "," & TextBox56.Text & "," & TextBox57.Text & "," & DerivedPriceText & "," & newshouhizeiritsu & "," & FoodLabel & "," & "," & "," & "," & "," & "," & "," & "," & "削除厳禁")
 
             ' The boxes get their line breaks back so the form shows the text as typed.
             TextBox3.Text = Replace(TextBox3.Text, "<br>", vbCrLf)

@@ -140,65 +140,65 @@ Partial Public Class Form7
             HaigoKind18.Text = Replace(HaigoKind18.Text, "#", "＃", , , CompareMethod.Binary)
             HaigoKind19.Text = Replace(HaigoKind19.Text, "#", "＃", , , CompareMethod.Binary)
             HaigoKind20.Text = Replace(HaigoKind20.Text, "#", "＃", , , CompareMethod.Binary)
-            ' SUSI joins every numeric field so one pass can reject any character other than a
+            ' NumericTexts joins every numeric field so one pass can reject any character other than a
             ' digit or a dot. Once dots are removed, "12.5" passes, while "-3", "1e3", "1,000" and
             ' spaces fail. Empty fields add nothing.
-            Dim SUSI As String = ""
-            SUSI = SUSI & TextBox5.Text
-            SUSI = SUSI & TextBox6.Text
-            SUSI = SUSI & TextBox7.Text
-            SUSI = SUSI & TextBox8.Text
-            SUSI = SUSI & TextBox9.Text
-            SUSI = SUSI & TextBox10.Text
-            SUSI = SUSI & TextBox11.Text
-            SUSI = SUSI & TextBox12.Text
-            SUSI = SUSI & TextBox13.Text
-            SUSI = SUSI & TextBox14.Text
-            SUSI = SUSI & TextBox15.Text
-            SUSI = SUSI & TextBox16.Text
-            SUSI = SUSI & TextBox17.Text
-            SUSI = SUSI & TextBox18.Text
-            SUSI = SUSI & TextBox19.Text
-            SUSI = SUSI & TextBox19_1.Text
-            SUSI = SUSI & TextBox19_2.Text
-            SUSI = SUSI & TextBox19_3.Text
-            SUSI = SUSI & TextBox19_4.Text
-            SUSI = SUSI & TextBox19_5.Text
-            SUSI = SUSI & TextBox20.Text
-            SUSI = SUSI & TextBox26.Text
-            SUSI = SUSI & TextBox27.Text
-            SUSI = SUSI & TextBox28.Text
-            SUSI = SUSI & TextBox29.Text
-            SUSI = SUSI & TextBox30.Text
-            SUSI = SUSI & TextBox31.Text
-            SUSI = SUSI & TextBox32.Text
-            SUSI = SUSI & TextBox33.Text
-            SUSI = SUSI & TextBox34.Text
-            SUSI = SUSI & TextBox35.Text
-            SUSI = SUSI & TextBox36.Text
-            SUSI = SUSI & TextBox37.Text
-            SUSI = SUSI & TextBox38.Text
-            SUSI = SUSI & TextBox39.Text
-            SUSI = SUSI & TextBox40.Text
-            SUSI = SUSI & TextBox41.Text
-            SUSI = SUSI & TextBox42.Text
-            SUSI = SUSI & TextBox43.Text
-            SUSI = SUSI & TextBox44.Text
-            SUSI = SUSI & TextBox45.Text
-            SUSI = SUSI & TextBox46.Text
-            SUSI = SUSI & TextBox47.Text
-            SUSI = SUSI & TextBox48.Text
-            SUSI = SUSI & TextBox49.Text
-            SUSI = SUSI & TextBox50.Text
-            SUSI = SUSI & TextBox57.Text
-            SUSI = Replace(SUSI, ".", "", , , CompareMethod.Binary)
-            SUSI = Replace(SUSI, "．", "", , , CompareMethod.Binary)
+            Dim NumericTexts As String = ""
+            NumericTexts = NumericTexts & TextBox5.Text
+            NumericTexts = NumericTexts & TextBox6.Text
+            NumericTexts = NumericTexts & TextBox7.Text
+            NumericTexts = NumericTexts & TextBox8.Text
+            NumericTexts = NumericTexts & TextBox9.Text
+            NumericTexts = NumericTexts & TextBox10.Text
+            NumericTexts = NumericTexts & TextBox11.Text
+            NumericTexts = NumericTexts & TextBox12.Text
+            NumericTexts = NumericTexts & TextBox13.Text
+            NumericTexts = NumericTexts & TextBox14.Text
+            NumericTexts = NumericTexts & TextBox15.Text
+            NumericTexts = NumericTexts & TextBox16.Text
+            NumericTexts = NumericTexts & TextBox17.Text
+            NumericTexts = NumericTexts & TextBox18.Text
+            NumericTexts = NumericTexts & TextBox19.Text
+            NumericTexts = NumericTexts & TextBox19_1.Text
+            NumericTexts = NumericTexts & TextBox19_2.Text
+            NumericTexts = NumericTexts & TextBox19_3.Text
+            NumericTexts = NumericTexts & TextBox19_4.Text
+            NumericTexts = NumericTexts & TextBox19_5.Text
+            NumericTexts = NumericTexts & TextBox20.Text
+            NumericTexts = NumericTexts & TextBox26.Text
+            NumericTexts = NumericTexts & TextBox27.Text
+            NumericTexts = NumericTexts & TextBox28.Text
+            NumericTexts = NumericTexts & TextBox29.Text
+            NumericTexts = NumericTexts & TextBox30.Text
+            NumericTexts = NumericTexts & TextBox31.Text
+            NumericTexts = NumericTexts & TextBox32.Text
+            NumericTexts = NumericTexts & TextBox33.Text
+            NumericTexts = NumericTexts & TextBox34.Text
+            NumericTexts = NumericTexts & TextBox35.Text
+            NumericTexts = NumericTexts & TextBox36.Text
+            NumericTexts = NumericTexts & TextBox37.Text
+            NumericTexts = NumericTexts & TextBox38.Text
+            NumericTexts = NumericTexts & TextBox39.Text
+            NumericTexts = NumericTexts & TextBox40.Text
+            NumericTexts = NumericTexts & TextBox41.Text
+            NumericTexts = NumericTexts & TextBox42.Text
+            NumericTexts = NumericTexts & TextBox43.Text
+            NumericTexts = NumericTexts & TextBox44.Text
+            NumericTexts = NumericTexts & TextBox45.Text
+            NumericTexts = NumericTexts & TextBox46.Text
+            NumericTexts = NumericTexts & TextBox47.Text
+            NumericTexts = NumericTexts & TextBox48.Text
+            NumericTexts = NumericTexts & TextBox49.Text
+            NumericTexts = NumericTexts & TextBox50.Text
+            NumericTexts = NumericTexts & TextBox57.Text
+            NumericTexts = Replace(NumericTexts, ".", "", , , CompareMethod.Binary)
+            NumericTexts = Replace(NumericTexts, "．", "", , , CompareMethod.Binary)
             ' When every numeric field is empty, the scan is skipped; the required finish ratio is
             ' checked separately below.
-            If SUSI <> "" Then
+            If NumericTexts <> "" Then
                 ' Char.IsDigit accepts any Unicode decimal digit, not only 0 to 9. The IsNumeric
                 ' chain below decides whether the text converts.
-                For Each c As Char In SUSI.ToCharArray()
+                For Each c As Char In NumericTexts.ToCharArray()
                     If Not Char.IsDigit(c) Then
                         MessageBox.Show("配合量(%)などには0以上の数字以外は入力できません。また、分割重量、販売価格、仕上り重量比などには0より大きい数字以外は入力できません", "お知らせ", MessageBoxButtons.OK)
                         Exit Sub
@@ -868,7 +868,7 @@ Partial Public Class Form7
 
         Try
             Dim todata() As String
-            Dim todatav() As String
+            Dim ExtraComboParts() As String
             Haigo = ""
             If ComboBox1.Text <> "" Then
                 todata = Split(ComboBox1.Text, ",")
@@ -987,39 +987,39 @@ Partial Public Class Form7
                 Haigo = Haigo & "<>" & todata(0) & "#" & todata(1) & "#" & TextBox19.Text & "#" & HaigoKind15.Text & "#" & "" & "#" & "" & "#" & "" & "#" & "" & "#"
             End If
             If ComboBox15_1.Text <> "" Then
-                todatav = Split(ComboBox15_1.Text, ",")
-                If todatav(0).Contains("J") Then
-                    todatav(1) = todatav(1).Remove(todatav(1).Length - JikaAddWord.Length, JikaAddWord.Length)
+                ExtraComboParts = Split(ComboBox15_1.Text, ",")
+                If ExtraComboParts(0).Contains("J") Then
+                    ExtraComboParts(1) = ExtraComboParts(1).Remove(ExtraComboParts(1).Length - JikaAddWord.Length, JikaAddWord.Length)
                 End If
-                Haigo = Haigo & "<>" & todatav(0) & "#" & todatav(1) & "#" & TextBox19_1.Text & "#" & HaigoKind16.Text & "#" & "" & "#" & "" & "#" & "" & "#" & "" & "#"
+                Haigo = Haigo & "<>" & ExtraComboParts(0) & "#" & ExtraComboParts(1) & "#" & TextBox19_1.Text & "#" & HaigoKind16.Text & "#" & "" & "#" & "" & "#" & "" & "#" & "" & "#"
             End If
             If ComboBox15_2.Text <> "" Then
-                todatav = Split(ComboBox15_2.Text, ",")
-                If todatav(0).Contains("J") Then
-                    todatav(1) = todatav(1).Remove(todatav(1).Length - JikaAddWord.Length, JikaAddWord.Length)
+                ExtraComboParts = Split(ComboBox15_2.Text, ",")
+                If ExtraComboParts(0).Contains("J") Then
+                    ExtraComboParts(1) = ExtraComboParts(1).Remove(ExtraComboParts(1).Length - JikaAddWord.Length, JikaAddWord.Length)
                 End If
-                Haigo = Haigo & "<>" & todatav(0) & "#" & todatav(1) & "#" & TextBox19_2.Text & "#" & HaigoKind17.Text & "#" & "" & "#" & "" & "#" & "" & "#" & "" & "#"
+                Haigo = Haigo & "<>" & ExtraComboParts(0) & "#" & ExtraComboParts(1) & "#" & TextBox19_2.Text & "#" & HaigoKind17.Text & "#" & "" & "#" & "" & "#" & "" & "#" & "" & "#"
             End If
             If ComboBox15_3.Text <> "" Then
-                todatav = Split(ComboBox15_3.Text, ",")
-                If todatav(0).Contains("J") Then
-                    todatav(1) = todatav(1).Remove(todatav(1).Length - JikaAddWord.Length, JikaAddWord.Length)
+                ExtraComboParts = Split(ComboBox15_3.Text, ",")
+                If ExtraComboParts(0).Contains("J") Then
+                    ExtraComboParts(1) = ExtraComboParts(1).Remove(ExtraComboParts(1).Length - JikaAddWord.Length, JikaAddWord.Length)
                 End If
-                Haigo = Haigo & "<>" & todatav(0) & "#" & todatav(1) & "#" & TextBox19_3.Text & "#" & HaigoKind18.Text & "#" & "" & "#" & "" & "#" & "" & "#" & "" & "#"
+                Haigo = Haigo & "<>" & ExtraComboParts(0) & "#" & ExtraComboParts(1) & "#" & TextBox19_3.Text & "#" & HaigoKind18.Text & "#" & "" & "#" & "" & "#" & "" & "#" & "" & "#"
             End If
             If ComboBox15_4.Text <> "" Then
-                todatav = Split(ComboBox15_4.Text, ",")
-                If todatav(0).Contains("J") Then
-                    todatav(1) = todatav(1).Remove(todatav(1).Length - JikaAddWord.Length, JikaAddWord.Length)
+                ExtraComboParts = Split(ComboBox15_4.Text, ",")
+                If ExtraComboParts(0).Contains("J") Then
+                    ExtraComboParts(1) = ExtraComboParts(1).Remove(ExtraComboParts(1).Length - JikaAddWord.Length, JikaAddWord.Length)
                 End If
-                Haigo = Haigo & "<>" & todatav(0) & "#" & todatav(1) & "#" & TextBox19_4.Text & "#" & HaigoKind19.Text & "#" & "" & "#" & "" & "#" & "" & "#" & "" & "#"
+                Haigo = Haigo & "<>" & ExtraComboParts(0) & "#" & ExtraComboParts(1) & "#" & TextBox19_4.Text & "#" & HaigoKind19.Text & "#" & "" & "#" & "" & "#" & "" & "#" & "" & "#"
             End If
             If ComboBox15_5.Text <> "" Then
-                todatav = Split(ComboBox15_5.Text, ",")
-                If todatav(0).Contains("J") Then
-                    todatav(1) = todatav(1).Remove(todatav(1).Length - JikaAddWord.Length, JikaAddWord.Length)
+                ExtraComboParts = Split(ComboBox15_5.Text, ",")
+                If ExtraComboParts(0).Contains("J") Then
+                    ExtraComboParts(1) = ExtraComboParts(1).Remove(ExtraComboParts(1).Length - JikaAddWord.Length, JikaAddWord.Length)
                 End If
-                Haigo = Haigo & "<>" & todatav(0) & "#" & todatav(1) & "#" & TextBox19_5.Text & "#" & HaigoKind20.Text & "#" & "" & "#" & "" & "#" & "" & "#" & "" & "#"
+                Haigo = Haigo & "<>" & ExtraComboParts(0) & "#" & ExtraComboParts(1) & "#" & TextBox19_5.Text & "#" & HaigoKind20.Text & "#" & "" & "#" & "" & "#" & "" & "#" & "" & "#"
             End If
 
             ' Only the recipe rows are required. The filling rows may all be empty, which leaves
@@ -1163,15 +1163,15 @@ Partial Public Class Form7
         End Try
         Try
             Dim DATAARY() As String
-            Dim shoriji1 As String
-            Dim shoriji2 As String
-            Dim shoriji3 As String
-            Dim zkk As Decimal
+            Dim ImageWidthText As String
+            Dim ImageHeightText As String
+            Dim ImageExtText As String
+            Dim zei As Decimal
             Dim newshouhizeiritsu As String
-            Dim shashinezaidewa1 As Decimal
-            Dim sh1hidou As Decimal
-            Dim kobetz1 As String
-            Dim yokakugen2 As String
+            Dim DerivedPrice As Decimal
+            Dim RoundedPrice As Decimal
+            Dim DerivedPriceText As String
+            Dim FoodLabel As String
             ' The whole of File2 is read into GGG first, because the rewrite below replaces the
             ' file with GGG and needs every unchanged record.
             FileOpen(1, File2, OpenMode.Input)
@@ -1187,15 +1187,15 @@ Partial Public Class Form7
                     If TextBox25.Text <> "" Then
                         ' TextBox25 holds the path of a newly chosen image. When it is set,
                         ' TextBox22–24 replace the stored fields 7–9.
-                        shoriji1 = TextBox22.Text
-                        shoriji2 = TextBox23.Text
-                        shoriji3 = TextBox24.Text
+                        ImageWidthText = TextBox22.Text
+                        ImageHeightText = TextBox23.Text
+                        ImageExtText = TextBox24.Text
                     Else
                         ' Without a new image, fields 7–9 are copied from the stored record, so
                         ' the stored image name stays as it was.
-                        shoriji1 = DATAARY(7)
-                        shoriji2 = DATAARY(8)
-                        shoriji3 = DATAARY(9)
+                        ImageWidthText = DATAARY(7)
+                        ImageHeightText = DATAARY(8)
+                        ImageExtText = DATAARY(9)
                     End If
 
                     'compoのpictureが空白だったら処理した后1をディレクトリと比較、合った場合削除
@@ -1210,9 +1210,9 @@ Partial Public Class Form7
                                 Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs,
                                 Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin,
                                 Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
-                            shoriji1 = ""
-                            shoriji2 = ""
-                            shoriji3 = ""
+                            ImageWidthText = ""
+                            ImageHeightText = ""
+                            ImageExtText = ""
                         End If
                     End If
                     'compoのpictureに入っていたら
@@ -1231,48 +1231,48 @@ Partial Public Class Form7
 
                     End If
                     '新消費税率
-                    zkk = 0
+                    zei = 0
                     newshouhizeiritsu = ""
-                    ' Only "10%" and "8%" set a rate. Any other text leaves zkk at 0 and field 18
+                    ' Only "10%" and "8%" set a rate. Any other text leaves zei at 0 and field 18
                     ' empty, so the derived price equals the entered price rounded to two places.
                     If ComboBox30.Text = "10%" Then
-                        zkk = 0.1
+                        zei = 0.1
                         ' Field 18 stores the rate as the text of the Decimal, not the ComboBox
                         ' label.
-                        newshouhizeiritsu = zkk
+                        newshouhizeiritsu = zei
                     ElseIf ComboBox30.Text = "8%" Then
-                        zkk = 0.08
-                        newshouhizeiritsu = zkk
+                        zei = 0.08
+                        newshouhizeiritsu = zei
                     End If
                     ' 新個別税込み
 
-                    shashinezaidewa1 = 0
-                    sh1hidou = 0
-                    kobetz1 = ""
+                    DerivedPrice = 0
+                    RoundedPrice = 0
+                    DerivedPriceText = ""
                     ' With no price entered, field 17 is left empty rather than 0.
                     If TextBox26.Text <> "" Then
                         ' With Config1 set to 税抜き or empty, the entered price is taken as before
                         ' tax and the tax is added: 1000 at 10% gives 1100. Any Config1 value
                         ' other than these and 税込み leaves the result at 0.
                         If Config1 = "税抜き" Or Config1 = "" Then
-                            shashinezaidewa1 = CDbl(TextBox26.Text) + (CDbl(TextBox26.Text) * zkk)
+                            DerivedPrice = CDbl(TextBox26.Text) + (CDbl(TextBox26.Text) * zei)
                         ElseIf Config1 = "税込み" Then
                             ' With 税込み, the entered price includes tax and the net is taken out.
                             ' At 10%, 1000 gives 909.0909…, stored as 909.09; at 8%, 925.9259…
                             ' becomes 925.93.
-                            shashinezaidewa1 = CDbl(TextBox26.Text) / (zkk + 1)
+                            DerivedPrice = CDbl(TextBox26.Text) / (zei + 1)
                         End If
                         ' Rounding is to two places with midpoints away from zero, so 12.345
                         ' becomes 12.35 rather than the banker's 12.34.
-                        sh1hidou = Math.Round(shashinezaidewa1, 2, MidpointRounding.AwayFromZero)
-                        sh1hidou = Double.Parse(sh1hidou)
-                        sh1hidou = Decimal.Parse(sh1hidou)
-                        kobetz1 = sh1hidou
+                        RoundedPrice = Math.Round(DerivedPrice, 2, MidpointRounding.AwayFromZero)
+                        RoundedPrice = Double.Parse(RoundedPrice)
+                        RoundedPrice = Decimal.Parse(RoundedPrice)
+                        DerivedPriceText = RoundedPrice
                     Else
-                        kobetz1 = ""
+                        DerivedPriceText = ""
                     End If
                     '価格のようの区切り生成
-                    yokakugen2 = ""
+                    FoodLabel = ""
                     ' TextBox59–64 get the "<br>" treatment here, inside the loop, because they
                     ' are only joined for the matching record.
                     TextBox59.Text = Replace(TextBox59.Text, vbCrLf, "<br>", , , CompareMethod.Binary)
@@ -1283,7 +1283,7 @@ Partial Public Class Form7
                     TextBox64.Text = Replace(TextBox64.Text, vbCrLf, "<br>", , , CompareMethod.Binary)
                     ' Seven texts are joined with "<>", each followed by "<>", so the field always
                     ' ends with "<>" even when all seven are empty.
-                    yokakugen2 = TextBox58.Text & "<>" & TextBox59.Text & "<>" & TextBox60.Text & "<>" & TextBox61.Text & "<>" & TextBox62.Text & "<>" & TextBox63.Text & "<>" & TextBox64.Text & "<>"
+                    FoodLabel = TextBox58.Text & "<>" & TextBox59.Text & "<>" & TextBox60.Text & "<>" & TextBox61.Text & "<>" & TextBox62.Text & "<>" & TextBox63.Text & "<>" & TextBox64.Text & "<>"
                     ' The edited record follows the same 28-field layout as the other branch.
                     ' Field 0 is the id and field 1 the name. Fields 2–4 and 14–15 hold free text
                     ' and field 5 the recipe rows. Field 6 is the split weight, fields 7–9 the
@@ -1293,9 +1293,9 @@ Partial Public Class Form7
                     ' 20–26 are written empty and field 27 is 削除厳禁, so fields 20–26 of this
                     ' product are cleared on every edit.
                     GGG = GGG & DATAARY(0) & "," & TextBox1.Text & "," & TextBox2.Text & "," & TextBox3.Text & "," &
-                          TextBox4.Text & "," & Haigo & "," & TextBox20.Text & "," & shoriji1 & "," & shoriji2 & "," & shoriji3 &
+                          TextBox4.Text & "," & Haigo & "," & TextBox20.Text & "," & ImageWidthText & "," & ImageHeightText & "," & ImageExtText &
                           "," & Haigo2 & "," & TextBox26.Text & "," & PERORG & "," & ComboBox29.Text & "," &
-                          TextBox55.Text & "," & TextBox56.Text & "," & TextBox57.Text & "," & kobetz1 & "," & newshouhizeiritsu & "," & yokakugen2 & "," &
+                          TextBox55.Text & "," & TextBox56.Text & "," & TextBox57.Text & "," & DerivedPriceText & "," & newshouhizeiritsu & "," & FoodLabel & "," &
                           "," & "," & "," & "," & "," & "," & ",削除厳禁" & vbCrLf
 
                 Else

@@ -55,10 +55,10 @@ Partial Module Module1
         ' Download when no version is recorded, the recorded one differs, or the file is missing,
         ' and only if Dir already exists.
         If (Config2 = "" Or Config2 <> fooddb_load Or (Not My.Computer.FileSystem.FileExists(Fooddb_Data_File))) And My.Computer.FileSystem.DirectoryExists(Dir) Then
-            Dim myWebClient_2 As New System.Net.WebClient()
-            myWebClient_2.Credentials = New System.Net.NetworkCredential(HtId, HtPass)
-            myWebClient_2.DownloadFile(Fooddb_Data_Url, Fooddb_Data_File)
-            myWebClient_2.Dispose()
+            Dim DataWebClient As New System.Net.WebClient()
+            DataWebClient.Credentials = New System.Net.NetworkCredential(HtId, HtPass)
+            DataWebClient.DownloadFile(Fooddb_Data_Url, Fooddb_Data_File)
+            DataWebClient.Dispose()
             ' Field order is Config1, version, name, then Config4 to Config10, each followed by a
             ' comma; the whole settings file is rewritten.
             Dim tr As String = Config1 & "," & fooddb_load & "," & fooddb_name & "," & Config4 & "," & Config5 & "," & Config6 & "," & Config7 & "," & Config8 & "," & Config9 & "," & Config10 & ","

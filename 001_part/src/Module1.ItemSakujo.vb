@@ -19,7 +19,7 @@ Partial Module Module1
             If checkTextFlg <> vbOK Then
                 Exit Sub
             End If
-            Dim yotei As String = ""
+            Dim KeptLines As String = ""
 
             Dim ItemFlg As String = ""
             Dim ItemImage As String = ""
@@ -52,7 +52,7 @@ Partial Module Module1
                     If SplitResult(0) <> Id Then
                         '判定
                         'ファイルをセット
-                        yotei = yotei &
+                        KeptLines = KeptLines &
                 SplitResult(0) & "," & SplitResult(1) & "," & SplitResult(2) & "," & SplitResult(3) & "," & SplitResult(4) & "," & SplitResult(5) & "," & SplitResult(6) & "," & SplitResult(7) & "," & SplitResult(8) & "," & SplitResult(9) & "," & SplitResult(10) & "," & SplitResult(11) & "," & SplitResult(12) & "," & SplitResult(13) & "," & SplitResult(14) & "," & SplitResult(15) & "," & SplitResult(16) & "," &
                 SplitResult(17) & "," & SplitResult(18) & "," & SplitResult(19) & "," & SplitResult(20) & "," & SplitResult(21) & "," & SplitResult(22) & "," & SplitResult(23) & "," & SplitResult(24) & "," & SplitResult(25) & "," & SplitResult(26) & ",削除厳禁" & vbCrLf
                     Else
@@ -81,13 +81,13 @@ Partial Module Module1
 
             ' This runs only after handle 1 is closed in the Finally above, because the same file
             ' is reopened here for output. Opening for output truncates it first. If every line
-            ' matched Id, yotei is empty and the file is left empty.
+            ' matched Id, KeptLines is empty and the file is left empty.
             Try
 
                 FileOpen(2, File2, OpenMode.Output)
 
                 'データをセット
-                Print(2, yotei)
+                Print(2, KeptLines)
 
             Catch ex As Exception
                 MsgBox(ex.Message)

@@ -118,7 +118,7 @@ Partial Module Module1
         Form1.ListBox10.Items.Clear()
 
         For Each GenHaigoIngredient As String In ResultGen
-            Dim WatasuBlank As String = ""
+            Dim EntryFound As String = ""
             PreIngCheck = 0
             Dim IngredientSplit() As String = Split(GenHaigoIngredient, "#")
             Try
@@ -352,17 +352,17 @@ Partial Module Module1
                             HaigoAll = HaigoAll + IngHaigoWt
                             PreIngCheck = PreIngCheck + 1
                             IncaseDelledButSomething = IncaseDelledButSomething + 1
-                            WatasuBlank = "atta"
+                            EntryFound = "atta"
                         End If
                     Loop
                 End If
 
                 ' An entry with no matching line still adds its amount to HaigoAll, so the
                 ' standard weights in ListBox8 are relative to the full recipe.
-                If WatasuBlank = "" Then
+                If EntryFound = "" Then
                     HaigoAll = HaigoAll + IngredientSplit(2)
                 End If
-                If WatasuBlank = "" Then
+                If EntryFound = "" Then
                     ' Keeps the same 14-field layout as a found entry, with "-" for every value,
                     ' so the ListBox8 loop can index it the same way.
                     Form1.ListBox7.Items.Add(IngredientSplit(2) & "," & IngredientSplit(0) & "<>" & IngredientSplit(1) & "(削除済)<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-<>-")
@@ -389,20 +389,20 @@ Partial Module Module1
         Next
 
         'Ksort to std sort
-        Dim KnownSort As ArrayList = New ArrayList()         ' create a ArrayList
-        Dim UnKnownSort As ArrayList = New ArrayList()
+        Dim RowTexts As ArrayList = New ArrayList()         ' create a ArrayList
+        Dim RowAmounts As ArrayList = New ArrayList()
         ' Splits at the first comma only. The amount becomes the Double sort key, and the rest is
         ' carried along as the item.
         For Each ThisGenIng_Data As String In Form1.ListBox7.Items
             Dim ThisGenIng() As String = Split(ThisGenIng_Data, ",")
-            Dim ThisGenName_KnownSort As Double = ThisGenIng(0)
-            UnKnownSort.Add(ThisGenName_KnownSort)
-            KnownSort.Add(ThisGenIng(1))          ' add an item to the ArrayList
+            Dim RowAmount As Double = ThisGenIng(0)
+            RowAmounts.Add(RowAmount)
+            RowTexts.Add(ThisGenIng(1))          ' add an item to the ArrayList
         Next
 
         Dim objArray2(1)() As Object
-        objArray2(0) = KnownSort.ToArray
-        objArray2(1) = UnKnownSort.ToArray
+        objArray2(0) = RowTexts.ToArray
+        objArray2(1) = RowAmounts.ToArray
 
 
         Dim myComparer As myReverser = New myReverser()        ' create a Comparer object
@@ -412,21 +412,21 @@ Partial Module Module1
         Array.Sort(objArray2(1), objArray2(1), myComparer)  'Not Really needed but keep here...
 
         Dim CheckChk As String = 1000
-        For MatsuzukiOk As Integer = 0 To objArray2(0).Length - 1
-            Dim GetStdMaterialWeightNumeric As String = 0
+        For RowIndex As Integer = 0 To objArray2(0).Length - 1
+            Dim StdWeight As String = 0
             If CheckChk <> "" And CheckChk <> "0" Then
                 ' Standard weight per 1000 units of mix. Example: amount 250 in HaigoAll 2000
                 ' gives 125. With HaigoAll zero this Double division gives Infinity or NaN instead
                 ' of throwing.
-                GetStdMaterialWeightNumeric = objArray2(1)(MatsuzukiOk) * (CDbl(CheckChk) / Convert.ToDouble(HaigoAll))
+                StdWeight = objArray2(1)(RowIndex) * (CDbl(CheckChk) / Convert.ToDouble(HaigoAll))
             Else
-                GetStdMaterialWeightNumeric = "内訳単位重量なし"
+                StdWeight = "内訳単位重量なし"
             End If
 
-            Dim NameAsIs() As String = Split(CStr(objArray2(0)(MatsuzukiOk)), "<>")
+            Dim NameAsIs() As String = Split(CStr(objArray2(0)(RowIndex)), "<>")
             ' Inserts the standard weight just before the last field, which is file field 10.
-            Form1.ListBox8.Items.Add(objArray2(1)(MatsuzukiOk) & "," & NameAsIs(0) & "," & NameAsIs(1) & "," & NameAsIs(2) & "," & NameAsIs(3) & "," & NameAsIs(4) & "," & NameAsIs(5) & "," & NameAsIs(6) & "," & NameAsIs(7) & "," & NameAsIs(8) & "," & NameAsIs(9) & "," & NameAsIs(10) & "," & NameAsIs(11) & "," & NameAsIs(12) & "," & GetStdMaterialWeightNumeric & "," & NameAsIs(13))
-        Next MatsuzukiOk
+            Form1.ListBox8.Items.Add(objArray2(1)(RowIndex) & "," & NameAsIs(0) & "," & NameAsIs(1) & "," & NameAsIs(2) & "," & NameAsIs(3) & "," & NameAsIs(4) & "," & NameAsIs(5) & "," & NameAsIs(6) & "," & NameAsIs(7) & "," & NameAsIs(8) & "," & NameAsIs(9) & "," & NameAsIs(10) & "," & NameAsIs(11) & "," & NameAsIs(12) & "," & StdWeight & "," & NameAsIs(13))
+        Next RowIndex
 
 
         ' Totals are computed only when every recipe entry matched a file line. Otherwise this
