@@ -746,7 +746,6 @@ Partial Public Class Form3
             Dim s19_5 As Double
             Dim s20 As Double
             Dim s25 As Double
-            Dim s52 As Double
             Dim s26 As Double
             Dim s27 As Double
             Dim s28 As Double

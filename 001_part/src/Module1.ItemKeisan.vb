@@ -276,7 +276,6 @@ Partial Module Module1
                                     Dim Genka21 As Decimal
                                     Dim Genka22 As Decimal = 1
 
-                                    Dim Genka31 As Decimal
                                     Dim Genka32 As Decimal = 1
 
                                     Dim Genka41 As Decimal
@@ -303,7 +302,6 @@ Partial Module Module1
                                     Dim Genka111 As Decimal
                                     Dim Genka112 As Decimal = 1
 
-                                    Dim Genka121 As Decimal
                                     Dim Genka122 As Decimal = 1
 
 
@@ -566,7 +564,6 @@ Partial Module Module1
                                     Dim Genka21 As Decimal
                                     Dim Genka22 As Decimal = 1
 
-                                    Dim Genka31 As Decimal
                                     Dim Genka32 As Decimal = 1
 
                                     Dim Genka41 As Decimal
@@ -593,11 +590,9 @@ Partial Module Module1
                                     Dim Genka111 As Decimal
                                     Dim Genka112 As Decimal = 1
 
-                                    Dim Genka121 As Decimal
                                     Dim Genka122 As Decimal = 1
 
 
-                                    Dim Genka151 As Decimal
                                     Dim Genka152 As Decimal = 1
 
                                     Dim Genka182 As Decimal = 1
@@ -1569,7 +1564,6 @@ Partial Module Module1
                                 Dim Genka21 As Decimal
                                 Dim Genka22 As Decimal = 1
 
-                                Dim Genka31 As Decimal
                                 Dim Genka32 As Decimal = 1
 
                                 Dim Genka41 As Decimal
@@ -1596,7 +1590,6 @@ Partial Module Module1
                                 Dim Genka111 As Decimal
                                 Dim Genka112 As Decimal = 1
 
-                                Dim Genka121 As Decimal
                                 Dim Genka122 As Decimal = 1
 
 
@@ -2007,7 +2000,6 @@ Partial Module Module1
                                 Dim Genka21 As Decimal
                                 Dim Genka22 As Decimal = 1
 
-                                Dim Genka31 As Decimal
                                 Dim Genka32 As Decimal = 1
 
                                 Dim Genka41 As Decimal
@@ -2034,11 +2026,9 @@ Partial Module Module1
                                 Dim Genka111 As Decimal
                                 Dim Genka112 As Decimal = 1
 
-                                Dim Genka121 As Decimal
                                 Dim Genka122 As Decimal = 1
 
 
-                                Dim Genka151 As Decimal
                                 Dim Genka152 As Decimal = 1
 
                                 Dim Genka182 As Decimal = 1
