@@ -67,7 +67,7 @@ Partial Module Module1
     ''' </summary>
     Public ExpFileName As String = "GKJ" & ProVersion & "エクスポート"
     Public ExpFile As String = ExpFileName & ".zip"
-    Public DataNmae As String = "GKJ" & ProVersion & ".dat"
+    Public DataName As String = "GKJ" & ProVersion & ".dat"
     Public DisposedFileName = "GenkaKeisanJouou_disposed.exe"
 
     ''' <summary>
