@@ -39,17 +39,17 @@ Public Class Form26
                     Try
                         FileOpen(1, File12, OpenMode.Input)
                         If EOF(1) = True Then
-                            ID = CStr(1)
+                            ID = "1"
                         Else
                             ' Every line overwrites ID, so the last line decides: a first field of
                             ' "ABC12" gives ID 13. An empty file gives 1.
                             While EOF(1) = False
                                 StrBuff = LineInput(1)
-                                Dim foo = (Split(StrBuff, ","))(0)
-                                Dim ary As Char() = foo.ToCharArray()
-                                Dim str As String
-                                str = New String(Array.FindAll(ary, Function(ch As Char) ch Like "[0-9]"))
-                                ID = CStr(CDbl(str) + 1)
+                                Dim FirstField = (Split(StrBuff, ","))(0)
+                                Dim FirstFieldChars As Char() = FirstField.ToCharArray()
+                                Dim Digits As String
+                                Digits = New String(Array.FindAll(FirstFieldChars, Function(ch As Char) ch Like "[0-9]"))
+                                ID = CStr(CDbl(Digits) + 1)
                             End While
                         End If
                         '***************************************************
@@ -61,36 +61,36 @@ Public Class Form26
                         FileClose(1)
                     End Try
                 Else
-                    ID = CStr(1)
+                    ID = "1"
                 End If
 
 ' Each hit on a used number restarts the scan from the top of File2, because the increased ID may
 ' match an entry already read. The Finally closes file 2 before the jump, so the reopen does not
 ' collide.
-BB:
+Rescan:
                 If My.Computer.FileSystem.FileExists(File2) = True Then
                     '******************************************************
                     Try
                         FileOpen(2, File2, OpenMode.Input)
                         While EOF(2) = False
-                            Dim ary As String
+                            Dim HouField As String
                             StrBuff = LineInput(2)
                             ' Field 20 of File2 holds "<>"-separated entries. The digits of each
                             ' entry's text before "#" are compared with the candidate ID.
-                            ary = (Split(StrBuff, ","))(20)
-                            If ary = "" Then
+                            HouField = (Split(StrBuff, ","))(20)
+                            If HouField = "" Then
                                 Continue While
                             End If
-                            Dim foo1 = (Split(ary, "<>"))
+                            Dim HouEntries = (Split(HouField, "<>"))
 
-                            For xx = 0 To foo1.Length - 1
-                                Dim bbf = (Split(foo1(xx), "#"))(0)
-                                Dim ary1cc As Char() = bbf.ToCharArray
-                                Dim ary1ba As String
-                                ary1ba = New String(Array.FindAll(ary1cc, Function(ch As Char) ch Like "[0-9]"))
-                                If ID = ary1ba Then
+                            For EntryIndex = 0 To HouEntries.Length - 1
+                                Dim EntryKey = (Split(HouEntries(EntryIndex), "#"))(0)
+                                Dim EntryKeyChars As Char() = EntryKey.ToCharArray
+                                Dim EntryDigits As String
+                                EntryDigits = New String(Array.FindAll(EntryKeyChars, Function(ch As Char) ch Like "[0-9]"))
+                                If ID = EntryDigits Then
                                     ID = CStr(CDbl(ID) + 1)
-                                    GoTo BB
+                                    GoTo Rescan
                                 End If
 
                             Next
@@ -115,7 +115,7 @@ BB:
                 Exit Sub
             End Try
 
-            Dim HouIniName As String = ""
+            Dim NewKey As String = ""
 
             '***************************************************
             Try
@@ -127,20 +127,20 @@ BB:
                     Exit Sub
                 Else
 
-                    Dim NumsHantei As String = ""
-                    NumsHantei = NumsHantei + TextBox4.Text
-                    NumsHantei = NumsHantei + TextBox5.Text
-                    NumsHantei = NumsHantei + TextBox6.Text
+                    Dim NumericTexts As String = ""
+                    NumericTexts = NumericTexts + TextBox4.Text
+                    NumericTexts = NumericTexts + TextBox5.Text
+                    NumericTexts = NumericTexts + TextBox6.Text
 
                     ' Periods are removed before the digit check, so signs and exponents are
                     ' rejected and only non-negative decimals get through. Text like "1.2.3"
                     ' passes here and is caught by IsNumeric below.
-                    NumsHantei = Replace(NumsHantei, ".", "")
-                    NumsHantei = Replace(NumsHantei, "．", "")
-                    If NumsHantei <> "" Then
+                    NumericTexts = Replace(NumericTexts, ".", "")
+                    NumericTexts = Replace(NumericTexts, "．", "")
+                    If NumericTexts <> "" Then
 
-                        Dim xx As Char() = NumsHantei.ToCharArray()
-                        For Each a As Char In xx
+                        Dim NumericChars As Char() = NumericTexts.ToCharArray()
+                        For Each a As Char In NumericChars
                             If Char.IsDigit(a) = False Then
                                 MessageBox.Show("価格などには、0以上の数字以外は入力できません。また、分母の数字には0より大きい数字以外は入力できません", "お知らせ", MessageBoxButtons.OK)
                                 Exit Sub
@@ -166,10 +166,10 @@ BB:
                     ElseIf TextBox4.Text = "" And TextBox5.Text = "" And TextBox6.Text <> "" Then
                         MessageBox.Show("包材等の重量だけを単独で入力することはできません", "お知らせ", MessageBoxButtons.OK)
                         Exit Sub
-                    ElseIf TextBox5.Text <> "" AndAlso CDbl(TextBox5.Text) = CDbl("0") Then
+                    ElseIf TextBox5.Text <> "" AndAlso CDbl(TextBox5.Text) = 0 Then
                         MessageBox.Show("分母に0は入力できません", "お知らせ", MessageBoxButtons.OK)
                         Exit Sub
-                    ElseIf TextBox6.Text <> "" AndAlso CDbl(TextBox6.Text) = CDbl("0") Then
+                    ElseIf TextBox6.Text <> "" AndAlso CDbl(TextBox6.Text) = 0 Then
                         MessageBox.Show("分母に0は入力できません", "お知らせ", MessageBoxButtons.OK)
                         Exit Sub
                     Else
@@ -186,32 +186,32 @@ BB:
                     Else
                     End If
 
-                    Dim DecimalNum As Decimal = 0
-                    Dim HouPerUnitsRice As String = ""
+                    Dim DerivedPrice As Decimal = 0
+                    Dim DerivedPriceText As String = ""
                     ' The stored value is the other tax form of the entered price. Tax-exclusive
                     ' entry at 8%: 100 becomes 108. Tax-inclusive entry: 108 / 1.08 gives 100. Any
                     ' other Config1 value leaves 0.
                     If TextBox4.Text <> "" Then
                         If Config1 = "税抜き" Or Config1 = "" Then
-                            DecimalNum = CDec(CDbl(TextBox4.Text) + (CDbl(TextBox4.Text) * Convert.ToDouble(TaxRate)))
+                            DerivedPrice = CDec(CDbl(TextBox4.Text) + (CDbl(TextBox4.Text) * Convert.ToDouble(TaxRate)))
                         ElseIf Config1 = "税込み" Then
-                            DecimalNum = CDec(CDbl(TextBox4.Text) / Convert.ToDouble(TaxRate + 1))
+                            DerivedPrice = CDec(CDbl(TextBox4.Text) / Convert.ToDouble(TaxRate + 1))
                         End If
-                        HouPerUnitsRice = CStr(DecimalNum)
+                        DerivedPriceText = CStr(DerivedPrice)
                     Else
-                        HouPerUnitsRice = ""
+                        DerivedPriceText = ""
                     End If
 
                     TextBox3.Text = Replace(TextBox3.Text, vbCrLf, "<br>")
 
-                    HouIniName = HouNameIni
+                    NewKey = HouNameIni
                     ' The record key is the prefix plus the ID. The ID scan reads its digits back
                     ' from this first field.
-                    HouIniName = HouIniName & ID
+                    NewKey = NewKey & ID
                     FileOpen(3, File12, OpenMode.Append)
                     ' Writes 21 comma-separated fields numbered 0 to 20. Fields 13 to 19 are left
                     ' empty and field 20 holds a fixed marker.
-                    PrintLine(3, HouIniName & "," & TextBox1.Text & "," & TextBox2.Text & "," & TextBox4.Text & "," & TextBox5.Text & "," & TextBox6.Text & "," & TextBox3.Text & "," & ComboBox1.Text & "," & TextBox7.Text & "," & TextBox8.Text & "," & TextBox9.Text & "," & HouPerUnitsRice & "," & CStr(TaxRate) & "," & "," & "," & "," & "," & "," & "," & ",削除厳禁")
+                    PrintLine(3, NewKey & "," & TextBox1.Text & "," & TextBox2.Text & "," & TextBox4.Text & "," & TextBox5.Text & "," & TextBox6.Text & "," & TextBox3.Text & "," & ComboBox1.Text & "," & TextBox7.Text & "," & TextBox8.Text & "," & TextBox9.Text & "," & DerivedPriceText & "," & CStr(TaxRate) & "," & "," & "," & "," & "," & "," & "," & ",削除厳禁")
 
                     TextBox3.Text = Replace(TextBox3.Text, "<br>", Chr(13) & Chr(10))
                     ' The image is copied only when width, height and extension were all captured.
@@ -219,10 +219,10 @@ BB:
                     If TextBox7.Text <> "" And TextBox8.Text <> "" And TextBox9.Text <> "" Then
                         ' CopyFile without overwrite throws if the target exists, so an older file
                         ' of the same name is sent to the recycle bin first.
-                        If My.Computer.FileSystem.FileExists(Dir & "\PkgImage\" & HouIniName & TextBox9.Text) = True Then
-                            My.Computer.FileSystem.DeleteFile(Dir & "\PkgImage\" & HouIniName & TextBox9.Text, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+                        If My.Computer.FileSystem.FileExists(Dir & "\PkgImage\" & NewKey & TextBox9.Text) = True Then
+                            My.Computer.FileSystem.DeleteFile(Dir & "\PkgImage\" & NewKey & TextBox9.Text, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
                         End If
-                        My.Computer.FileSystem.CopyFile(TextBox10.Text, Dir & "\PkgImage\" & HouIniName & TextBox9.Text)
+                        My.Computer.FileSystem.CopyFile(TextBox10.Text, Dir & "\PkgImage\" & NewKey & TextBox9.Text)
                     End If
 
                     MsgBox("登録しました。", MsgBoxStyle.Information, "お知らせ")
@@ -238,9 +238,9 @@ BB:
             Try
                 ' The new entry is reselected by its list text, so it is found only if that text
                 ' exactly matches an item built by Houzaitou_Load.
-                Dim gofe As String = HouIniName + "," + TextBox1.Text + HouAddWord
+                Dim FindWord As String = NewKey + "," + TextBox1.Text + HouAddWord
                 Call Houzaitou_Load()
-                Form1.ListBox15.SelectedItem = gofe
+                Form1.ListBox15.SelectedItem = FindWord
             Catch ex As Exception
                 MsgBox(ex.Message)
                 Exit Sub

@@ -67,22 +67,22 @@ Public Class Form27
                     Exit Sub
                 End If
 
-                Dim Hyouzikessanpattern As String = ""
-                Hyouzikessanpattern &= TextBox4.Text
-                Hyouzikessanpattern &= TextBox5.Text
-                Hyouzikessanpattern &= TextBox6.Text
+                Dim NumericTexts As String = ""
+                NumericTexts &= TextBox4.Text
+                NumericTexts &= TextBox5.Text
+                NumericTexts &= TextBox6.Text
                 ' Dots are removed so decimals pass the digit check, while a minus sign or any
                 ' other character fails it. Text such as 1.2.3 still passes here, so the IsNumeric
                 ' checks below are needed.
-                Hyouzikessanpattern = Replace(Hyouzikessanpattern, ".", "")
-                Hyouzikessanpattern = Replace(Hyouzikessanpattern, "．", "")
-                If Hyouzikessanpattern <> "" Then
-                    For Each [cChar] As Char In Hyouzikessanpattern.ToCharArray
-                        If Char.IsDigit([cChar]) = False Then
+                NumericTexts = Replace(NumericTexts, ".", "")
+                NumericTexts = Replace(NumericTexts, "．", "")
+                If NumericTexts <> "" Then
+                    For Each NumericChar As Char In NumericTexts.ToCharArray
+                        If Char.IsDigit(NumericChar) = False Then
                             MessageBox.Show("価格や重量などには、0以上の数字以外は入力できません。また、分母の数字には0より大きい数字以外は入力できません", "お知らせ", MessageBoxButtons.OK)
                             Exit Sub
                         End If
-                    Next [cChar]
+                    Next NumericChar
                 End If
 
                 If TextBox4.Text <> "" And IsNumeric(TextBox4.Text) = False Then
@@ -152,42 +152,42 @@ Public Class Form27
                     FileClose(1)
                 End Try
 
-                ' NNN marks a rename. NNN2 and NNN3 hold the old id and name, and NNN4 holds the
+                ' Renamed marks a rename. OldId and OldName hold the old id and name, and ProductData holds the
                 ' rebuilt product file.
-                Dim NNN As String = "no"
-                Dim NNN2 As String = ""
-                Dim NNN3 As String = ""
-                Dim NNN4 As String = ""    '書き込み用
+                Dim Renamed As String = "no"
+                Dim OldId As String = ""
+                Dim OldName As String = ""
+                Dim ProductData As String = ""    '書き込み用
                 Try
                     FileOpen(2, File12, OpenMode.Input)
                     Do Until EOF(2)
                         StrBuff = LineInput(2)
-                        Dim NN As String() = Split(StrBuff, ",")
-                        If NN(0) = TextBox11.Text Then
+                        Dim Fields As String() = Split(StrBuff, ",")
+                        If Fields(0) = TextBox11.Text Then
                             '下は画像ファイルを変更するかどうかの処理である（画像ファイルをTextBox10に表示）TextBox10に画像ファイルパスが表示されれば、新たに画像ファイル選択を押したということになる
                             TextBox3.Text = Replace(TextBox3.Text, vbCrLf, "<br>")
-                            Dim SyasinPathName As String = ""
-                            Dim SyasinSyasinWidth As String = ""
-                            Dim SyasiSyasinnExt As String = ""
+                            Dim ImageWidthText As String = ""
+                            Dim ImageHeightText As String = ""
+                            Dim ImageExtText As String = ""
                             ' A nonempty TextBox10 means a new image was chosen. Otherwise the
                             ' record's stored picture fields are kept.
                             If TextBox10.Text <> "" Then
-                                SyasinPathName = TextBox7.Text
-                                SyasinSyasinWidth = TextBox8.Text
-                                SyasiSyasinnExt = TextBox9.Text
+                                ImageWidthText = TextBox7.Text
+                                ImageHeightText = TextBox8.Text
+                                ImageExtText = TextBox9.Text
                             Else
-                                SyasinPathName = NN(8)
-                                SyasinSyasinWidth = NN(9)
-                                SyasiSyasinnExt = NN(10)
+                                ImageWidthText = Fields(8)
+                                ImageHeightText = Fields(9)
+                                ImageExtText = Fields(10)
                             End If
                             ' A cleared picture with an image file still on disk means the picture
                             ' was removed. The file named id plus old extension goes to the
                             ' recycle bin and the picture fields are blanked.
-                            If PictureBox1.Image Is Nothing AndAlso My.Computer.FileSystem.FileExists(Dir & "\PkgImage\" & NN(0) & NN(10)) = True Then
-                                My.Computer.FileSystem.DeleteFile(Dir & "\PkgImage\" & NN(0) & NN(10), FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
-                                SyasinPathName = ""
-                                SyasinSyasinWidth = ""
-                                SyasiSyasinnExt = ""
+                            If PictureBox1.Image Is Nothing AndAlso My.Computer.FileSystem.FileExists(Dir & "\PkgImage\" & Fields(0) & Fields(10)) = True Then
+                                My.Computer.FileSystem.DeleteFile(Dir & "\PkgImage\" & Fields(0) & Fields(10), FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
+                                ImageWidthText = ""
+                                ImageHeightText = ""
+                                ImageExtText = ""
                             End If
                             '下は消費税の額の処理である
                             Dim NowSyouhizei As Decimal = Nothing
@@ -216,11 +216,11 @@ Public Class Form27
                             ' weight, 6 description, 7 category, 8 width, 9 height, 10 extension,
                             ' 11 converted price, 12 tax rate, 13 to 19 empty, 20 the fixed
                             ' marker. Unchanged lines and new records use the same 21 fields.
-                            NewData = NewData & NN(0) & "," & TextBox1.Text & "," & TextBox2.Text & "," & TextBox4.Text & "," & TextBox5.Text & "," & TextBox6.Text & "," & TextBox3.Text & "," & ComboBox1.Text & "," & SyasinPathName & "," & SyasinSyasinWidth & "," & SyasiSyasinnExt & "," & NowTanka2 & "," & NowSyouhizei & "," & "," & "," & "," & "," & "," & "," & ",削除厳禁" & vbCrLf
-                            NNN2 = NN(0)
-                            NNN3 = NN(1)
-                            If NNN3 <> TextBox1.Text Then
-                                NNN = "yes"
+                            NewData = NewData & Fields(0) & "," & TextBox1.Text & "," & TextBox2.Text & "," & TextBox4.Text & "," & TextBox5.Text & "," & TextBox6.Text & "," & TextBox3.Text & "," & ComboBox1.Text & "," & ImageWidthText & "," & ImageHeightText & "," & ImageExtText & "," & NowTanka2 & "," & NowSyouhizei & "," & "," & "," & "," & "," & "," & "," & ",削除厳禁" & vbCrLf
+                            OldId = Fields(0)
+                            OldName = Fields(1)
+                            If OldName <> TextBox1.Text Then
+                                Renamed = "yes"
                             End If
 
 
@@ -238,7 +238,7 @@ Public Class Form27
                             ' Every line needs at least 20 fields. A shorter line throws, and the
                             ' Catch exits before File12 is rewritten, so the file keeps its old
                             ' content.
-                            NewData = NewData & NN(0) & "," & NN(1) & "," & NN(2) & "," & NN(3) & "," & NN(4) & "," & NN(5) & "," & NN(6) & "," & NN(7) & "," & NN(8) & "," & NN(9) & "," & NN(10) & "," & NN(11) & "," & NN(12) & "," & NN(13) & "," & NN(14) & "," & NN(15) & "," & NN(16) & "," & NN(17) & "," & NN(18) & "," & NN(19) & ",削除厳禁" & vbCrLf
+                            NewData = NewData & Fields(0) & "," & Fields(1) & "," & Fields(2) & "," & Fields(3) & "," & Fields(4) & "," & Fields(5) & "," & Fields(6) & "," & Fields(7) & "," & Fields(8) & "," & Fields(9) & "," & Fields(10) & "," & Fields(11) & "," & Fields(12) & "," & Fields(13) & "," & Fields(14) & "," & Fields(15) & "," & Fields(16) & "," & Fields(17) & "," & Fields(18) & "," & Fields(19) & ",削除厳禁" & vbCrLf
                         End If
                     Loop
                 Catch ex As Exception
@@ -261,10 +261,10 @@ Public Class Form27
                 End Try
 
                 Try
-                    Dim SeiDaiWord As String = ""
+                    Dim UpdatedNames As String = ""
 
                     '製品ファイル上の処理
-                    If My.Computer.FileSystem.FileExists(File2) = True And NNN = "yes" Then
+                    If My.Computer.FileSystem.FileExists(File2) = True And Renamed = "yes" Then
                         Try
                             FileOpen(4, File2, OpenMode.Input)
                             Do Until EOF(4)
@@ -272,8 +272,8 @@ Public Class Form27
                                 ' Product lines name a packaging item as id#name. The id is
                                 ' unchanged, so only the name part is replaced, wherever that text
                                 ' appears in the line.
-                                StrBuff = Replace(StrBuff, NNN2 & "#" & NNN3, TextBox11.Text & "#" & TextBox1.Text)
-                                NNN4 = NNN4 & StrBuff & vbCrLf
+                                StrBuff = Replace(StrBuff, OldId & "#" & OldName, TextBox11.Text & "#" & TextBox1.Text)
+                                ProductData = ProductData & StrBuff & vbCrLf
                             Loop
                         Catch ex As Exception
                             MsgBox(ex.Message)
@@ -284,10 +284,10 @@ Public Class Form27
 
                         Try
                             FileOpen(5, File2, OpenMode.Output)
-                            Print(5, NNN4)
+                            Print(5, ProductData)
                             ' This is set only after the write succeeded, so the rename notice
                             ' appears only then.
-                            SeiDaiWord = SeiDaiWord & "製品" & " "
+                            UpdatedNames = UpdatedNames & "製品" & " "
                         Catch ex As Exception
                             MsgBox(ex.Message)
                             Exit Sub
@@ -296,8 +296,8 @@ Public Class Form27
                         End Try
                     End If
 
-                    If SeiDaiWord <> "" Then
-                        MsgBox("包材等名が変更されましたので、すでに登録されている" & SeiDaiWord & "に書き込まれている当該包材等名をすべて書きかえました。", MsgBoxStyle.Information, "お知らせ")
+                    If UpdatedNames <> "" Then
+                        MsgBox("包材等名が変更されましたので、すでに登録されている" & UpdatedNames & "に書き込まれている当該包材等名をすべて書きかえました。", MsgBoxStyle.Information, "お知らせ")
                     End If
 
                 Catch ex As Exception
@@ -309,9 +309,9 @@ Public Class Form27
                 Try
                     ' This text must match the item format of the reloaded list (id, name,
                     ' HouAddWord) for the selection to take.
-                    Dim Homaker As String = TextBox11.Text & "," & TextBox1.Text & HouAddWord
+                    Dim FindWord As String = TextBox11.Text & "," & TextBox1.Text & HouAddWord
                     Houzaitou_Load()
-                    Form1.ListBox15.SelectedItem = Homaker
+                    Form1.ListBox15.SelectedItem = FindWord
                 Catch ex As Exception
                     MsgBox(ex.Message)
                     Exit Sub
@@ -354,14 +354,14 @@ Public Class Form27
             Exit Sub
         End Try
 
-        Dim Nn As String
+        Dim NewNumber As String
         Try
             If My.Computer.FileSystem.FileExists(File12) = True Then
                 Try
                     FileOpen(1, File12, OpenMode.Input)
                     ' An empty file starts numbering at 1.
                     If EOF(1) = True Then
-                        Nn = 1
+                        NewNumber = 1
                     End If
                     ' Only the last line's id is read, so ids must stay in ascending order.
                     ' Appending new records keeps it that way. Its digits plus one give the next
@@ -370,7 +370,7 @@ Public Class Form27
                     Do Until EOF(1)
                         Dim C As String = Split(LineInput(1), ",")(0)
                         Dim Ch() As Char = C.ToCharArray()
-                        Nn = CDbl(New String(Array.FindAll(Ch, Function(ch1) CStr(ch1) Like "[0-9]"))) + 1
+                        NewNumber = CDbl(New String(Array.FindAll(Ch, Function(ch1) CStr(ch1) Like "[0-9]"))) + 1
                     Loop
                 Catch ex As Exception
                     MsgBox(ex.Message)
@@ -379,7 +379,7 @@ Public Class Form27
                     FileClose(1)
                 End Try
             Else
-                Nn = 1
+                NewNumber = 1
             End If
             ' The candidate number is raised past any number still used in field 20 of the product
             ' file. That field joins references with "<>", and each reference is id#name. On a
@@ -391,19 +391,19 @@ Public Class Form27
                     Do Until EOF(2)
                         Dim N As String() = Split(LineInput(2), ",")
                         If N(20) <> "" Then
-                            Dim HouGo(), HouGoChild As String
-                            HouGo = Split(N(20), "<>")
-                            For Each HouGoChild In HouGo
-                                Dim HouGo2() As String
-                                HouGo2 = Split(HouGoChild, "#")
+                            Dim HouEntries(), HouEntry As String
+                            HouEntries = Split(N(20), "<>")
+                            For Each HouEntry In HouEntries
+                                Dim HouEntryFields() As String
+                                HouEntryFields = Split(HouEntry, "#")
 
-                                Dim Ch2() As Char = HouGo2(0).ToCharArray()
-                                Dim HiGo As String = New String(Array.FindAll(Ch2, Function(ch1) CStr(ch1) Like "[0-9]"))
-                                If Nn = HiGo Then
-                                    Nn = CDbl(Nn) + 1
-                                    GoTo LoopO
+                                Dim Ch2() As Char = HouEntryFields(0).ToCharArray()
+                                Dim EntryDigits As String = New String(Array.FindAll(Ch2, Function(ch1) CStr(ch1) Like "[0-9]"))
+                                If NewNumber = EntryDigits Then
+                                    NewNumber = CDbl(NewNumber) + 1
+                                    GoTo Rescan
                                 End If
-                            Next HouGoChild
+                            Next HouEntry
                         End If
 
                     Loop
@@ -414,10 +414,10 @@ Public Class Form27
                 Finally
                     FileClose(2)
                 End Try
-LoopO:
+Rescan:
             Loop
             ' Five or more digits (10000 and up) are refused, so numbers end at 9999.
-            If Len(Nn) >= 5 Then
+            If Len(NewNumber) >= 5 Then
                 MsgBox("包材等登録の容量を超えました", MsgBoxStyle.Information, "お知らせ")
                 Exit Sub
             End If
@@ -426,7 +426,7 @@ LoopO:
             Exit Sub
         End Try
 
-        Dim Nn2 As String = ""
+        Dim NewKey As String = ""
         Try
             Try
                 If TextBox1.Text = "" Then
@@ -438,19 +438,19 @@ LoopO:
                     Exit Sub
                 End If
 
-                Dim Hyouzikessanpattern As String = ""
-                Hyouzikessanpattern &= TextBox4.Text
-                Hyouzikessanpattern &= TextBox5.Text
-                Hyouzikessanpattern &= TextBox6.Text
-                Hyouzikessanpattern = Replace(Hyouzikessanpattern, ".", "")
-                Hyouzikessanpattern = Replace(Hyouzikessanpattern, "．", "")
-                If Hyouzikessanpattern <> "" Then
-                    For Each [cChar] As Char In Hyouzikessanpattern.ToCharArray
-                        If Char.IsDigit([cChar]) = False Then
+                Dim NumericTexts As String = ""
+                NumericTexts &= TextBox4.Text
+                NumericTexts &= TextBox5.Text
+                NumericTexts &= TextBox6.Text
+                NumericTexts = Replace(NumericTexts, ".", "")
+                NumericTexts = Replace(NumericTexts, "．", "")
+                If NumericTexts <> "" Then
+                    For Each NumericChar As Char In NumericTexts.ToCharArray
+                        If Char.IsDigit(NumericChar) = False Then
                             MessageBox.Show("価格などには、0以上の数字以外は入力できません。また、分母の数字には0より大きい数字以外は入力できません", "お知らせ", MessageBoxButtons.OK)
                             Exit Sub
                         End If
-                    Next [cChar]
+                    Next NumericChar
                 End If
                 If TextBox4.Text <> "" And IsNumeric(TextBox4.Text) = False Then
                     MessageBox.Show(TextBox4.Text & "は、数字ではありません。", "お知らせ", MessageBoxButtons.OK)
@@ -506,42 +506,42 @@ LoopO:
 
                 TextBox3.Text = Replace(TextBox3.Text, vbCrLf, "<br>")
                 ' The new id is HouNameIni followed by the number found above.
-                Nn2 = HouNameIni
-                Nn2 = Nn2 & Nn
+                NewKey = HouNameIni
+                NewKey = NewKey & NewNumber
 
-                Dim SyasinPathName As String = ""
-                Dim SyasinSyasinWidth As String = ""
-                Dim SyasiSyasinnExt As String = ""
-                ' TextBox12 to TextBox15 are never written in this class. When TextBox15 holds a
-                ' path, that picture is used for the new record.
+                Dim ImageWidthText As String = ""
+                Dim ImageHeightText As String = ""
+                Dim ImageExtText As String = ""
+                ' TextBox12 to TextBox15 hold the stored picture that Form27_Load found. When
+                ' TextBox15 holds a path, that picture is used for the new record.
                 If TextBox10.Text <> "" Then
-                    SyasinPathName = TextBox7.Text
-                    SyasinSyasinWidth = TextBox8.Text
-                    SyasiSyasinnExt = TextBox9.Text
+                    ImageWidthText = TextBox7.Text
+                    ImageHeightText = TextBox8.Text
+                    ImageExtText = TextBox9.Text
                 ElseIf TextBox15.Text <> "" Then
-                    SyasinPathName = TextBox12.Text
-                    SyasinSyasinWidth = TextBox13.Text
-                    SyasiSyasinnExt = TextBox14.Text
+                    ImageWidthText = TextBox12.Text
+                    ImageHeightText = TextBox13.Text
+                    ImageExtText = TextBox14.Text
                 End If
                 ' Appending keeps the newest, highest id at the end, which the number search
                 ' depends on.
                 FileOpen(3, File12, OpenMode.Append)
-                PrintLine(3, Nn2 & "," & TextBox1.Text & "," & TextBox2.Text & "," & TextBox4.Text & "," & TextBox5.Text & "," & TextBox6.Text & "," & TextBox3.Text & "," & ComboBox1.Text & "," & SyasinPathName & "," & SyasinSyasinWidth & "," & SyasiSyasinnExt & "," & NowTanka2 & "," & NowSyouhizei & "," & "," & "," & "," & "," & "," & "," & ",削除厳禁")
+                PrintLine(3, NewKey & "," & TextBox1.Text & "," & TextBox2.Text & "," & TextBox4.Text & "," & TextBox5.Text & "," & TextBox6.Text & "," & TextBox3.Text & "," & ComboBox1.Text & "," & ImageWidthText & "," & ImageHeightText & "," & ImageExtText & "," & NowTanka2 & "," & NowSyouhizei & "," & "," & "," & "," & "," & "," & "," & ",削除厳禁")
                 TextBox3.Text = Replace(TextBox3.Text, "<br>", vbCrLf)
                 ' FileOk fills TextBox7 to TextBox10 together and Button4 clears them together, so
                 ' these three fields mean an image was chosen.
                 If TextBox7.Text <> "" And TextBox8.Text <> "" And TextBox9.Text <> "" Then
-                    If My.Computer.FileSystem.FileExists(Dir & "\PkgImage\" & Nn2 & TextBox9.Text) = True Then
-                        My.Computer.FileSystem.DeleteFile(Dir & "\PkgImage\" & Nn2 & TextBox9.Text, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
+                    If My.Computer.FileSystem.FileExists(Dir & "\PkgImage\" & NewKey & TextBox9.Text) = True Then
+                        My.Computer.FileSystem.DeleteFile(Dir & "\PkgImage\" & NewKey & TextBox9.Text, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
                     End If
                     ' CopyFile without overwrite fails when the target exists, hence the delete
                     ' before it.
-                    My.Computer.FileSystem.CopyFile(TextBox10.Text, Dir & "\PkgImage\" & Nn2 & TextBox9.Text)
+                    My.Computer.FileSystem.CopyFile(TextBox10.Text, Dir & "\PkgImage\" & NewKey & TextBox9.Text)
                 ElseIf TextBox12.Text <> "" And TextBox13.Text <> "" And TextBox14.Text <> "" Then
-                    If My.Computer.FileSystem.FileExists(Dir & "\PkgImage\" & Nn2 & TextBox14.Text) = True Then
-                        My.Computer.FileSystem.DeleteFile(Dir & "\PkgImage\" & Nn2 & TextBox14.Text, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
+                    If My.Computer.FileSystem.FileExists(Dir & "\PkgImage\" & NewKey & TextBox14.Text) = True Then
+                        My.Computer.FileSystem.DeleteFile(Dir & "\PkgImage\" & NewKey & TextBox14.Text, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
                     End If
-                    My.Computer.FileSystem.CopyFile(TextBox15.Text, Dir & "\PkgImage\" & Nn2 & TextBox14.Text)
+                    My.Computer.FileSystem.CopyFile(TextBox15.Text, Dir & "\PkgImage\" & NewKey & TextBox14.Text)
                 End If
                 MsgBox("登録しました。", MsgBoxStyle.Information, "お知らせ")
             Catch ex As Exception
@@ -552,7 +552,7 @@ LoopO:
             End Try
 
             Try
-                Dim FindWord As String = Nn2 & "," & TextBox1.Text & HouAddWord
+                Dim FindWord As String = NewKey & "," & TextBox1.Text & HouAddWord
                 Houzaitou_Load()
                 Form1.ListBox15.SelectedItem = FindWord
             Catch ex As Exception
