@@ -1362,8 +1362,9 @@ Partial Public Class Form7
             Dim newshouhizeiritsu As String = ""
 
             ' zei is a Decimal fraction: 0.1 for 10% and 0.08 for 8%. Only these two exact combo
-            ' texts are recognised. Any other text leaves zei at 0 and newshouhizeiritsu empty, so field 18 is
-            ' blank. newshouhizeiritsu holds the fraction as text, such as "0.08", not the percent label.
+            ' texts are recognised. Any other text leaves zei at 0 and newshouhizeiritsu empty, so
+            ' field 18 is blank. newshouhizeiritsu holds the fraction as text, such as "0.08", not
+            ' the percent label.
             If ComboBox30.Text = "10%" Then
                 zei = 1 / 10
                 newshouhizeiritsu = zei

@@ -833,9 +833,9 @@ Partial Public Class Form7
         If My.Computer.FileSystem.DirectoryExists(Dir) = False Then
             My.Computer.FileSystem.CreateDirectory(Dir)
         End If
-        ' GGG collects the complete new content of File2. Atta is set to "a" once the product id
-        ' is found.
-        GGG = ""
+        ' NewItemsData collects the complete new content of File2. Atta is set to "a" once the
+        ' product id is found.
+        NewItemsData = ""
         Atta = ""
         'ここからチェック
         If My.Computer.FileSystem.FileExists(File2) = True Then
@@ -1172,8 +1172,8 @@ Partial Public Class Form7
             Dim RoundedPrice As Decimal
             Dim DerivedPriceText As String
             Dim FoodLabel As String
-            ' The whole of File2 is read into GGG first, because the rewrite below replaces the
-            ' file with GGG and needs every unchanged record.
+            ' The whole of File2 is read into NewItemsData first, because the rewrite below
+            ' replaces the file with NewItemsData and needs every unchanged record.
             FileOpen(1, File2, OpenMode.Input)
             Do Until EOF(1)
                 StrBuff = LineInput(1)
@@ -1292,7 +1292,7 @@ Partial Public Class Form7
                     ' derived price, 18 the tax rate and 19 the joined TextBox58–64 text. Fields
                     ' 20–26 are written empty and field 27 is 削除厳禁, so fields 20–26 of this
                     ' product are cleared on every edit.
-                    GGG = GGG & DATAARY(0) & "," & TextBox1.Text & "," & TextBox2.Text & "," & TextBox3.Text & "," &
+                    NewItemsData = NewItemsData & DATAARY(0) & "," & TextBox1.Text & "," & TextBox2.Text & "," & TextBox3.Text & "," &
                           TextBox4.Text & "," & Haigo & "," & TextBox20.Text & "," & ImageWidthText & "," & ImageHeightText & "," & ImageExtText &
                           "," & Haigo2 & "," & TextBox26.Text & "," & PERORG & "," & ComboBox29.Text & "," &
                           TextBox55.Text & "," & TextBox56.Text & "," & TextBox57.Text & "," & DerivedPriceText & "," & newshouhizeiritsu & "," & FoodLabel & "," &
@@ -1304,7 +1304,7 @@ Partial Public Class Form7
                     ' line with fewer than 27 fields, a blank line included, raises
                     ' IndexOutOfRange. The Catch then exits before File2 is opened for output, so
                     ' the file is left as it was.
-                    GGG = GGG & DATAARY(0) & "," & DATAARY(1) & "," & DATAARY(2) & "," & DATAARY(3) & "," & DATAARY(4) & "," & DATAARY(5) & "," & DATAARY(6) & "," & DATAARY(7) & "," & DATAARY(8) & "," & DATAARY(9) & "," & DATAARY(10) & "," & DATAARY(11) & "," & DATAARY(12) & "," & DATAARY(13) & "," & DATAARY(14) & "," & DATAARY(15) & "," & DATAARY(16) & "," & DATAARY(17) & "," & DATAARY(18) & "," & DATAARY(19) & "," & DATAARY(20) & "," & DATAARY(21) & "," & DATAARY(22) & "," & DATAARY(23) & "," & DATAARY(24) & "," & DATAARY(25) & "," & DATAARY(26) & ",削除厳禁" & vbCrLf
+                    NewItemsData = NewItemsData & DATAARY(0) & "," & DATAARY(1) & "," & DATAARY(2) & "," & DATAARY(3) & "," & DATAARY(4) & "," & DATAARY(5) & "," & DATAARY(6) & "," & DATAARY(7) & "," & DATAARY(8) & "," & DATAARY(9) & "," & DATAARY(10) & "," & DATAARY(11) & "," & DATAARY(12) & "," & DATAARY(13) & "," & DATAARY(14) & "," & DATAARY(15) & "," & DATAARY(16) & "," & DATAARY(17) & "," & DATAARY(18) & "," & DATAARY(19) & "," & DATAARY(20) & "," & DATAARY(21) & "," & DATAARY(22) & "," & DATAARY(23) & "," & DATAARY(24) & "," & DATAARY(25) & "," & DATAARY(26) & ",削除厳禁" & vbCrLf
                 End If
             Loop
             ' This turns "<br>" back into line breaks in the form once the record text has been
@@ -1327,11 +1327,11 @@ Partial Public Class Form7
         End Try
 
         Try
-            ' Output mode truncates File2 and writes all of GGG at once. This runs only if the
-            ' read loop finished without error, because every Catch above exits the Sub. Print
-            ' adds no line ending of its own; GGG already ends each record with vbCrLf.
+            ' Output mode truncates File2 and writes all of NewItemsData at once. This runs only if
+            ' the read loop finished without error, because every Catch above exits the Sub. Print
+            ' adds no line ending of its own; NewItemsData already ends each record with vbCrLf.
             FileOpen(2, File2, OpenMode.Output)
-            Print(2, GGG)
+            Print(2, NewItemsData)
         Catch ex As Exception
             MsgBox(ex.Message)
             Exit Sub

@@ -2568,8 +2568,8 @@ Partial Module Module1
                 Dim FillPortionGrams As String
                 If strSplitA(6) <> "" And strSplitA(6) <> "0" Then
 
-                    ' FillRowFields(13) is the dough weight the filling is stated for. Example: 20 g per
-                    ' 60 g of dough with a 90 g divided weight gives 20 × 90 / 60 = 30 g per
+                    ' FillRowFields(13) is the dough weight the filling is stated for. Example: 20 g
+                    ' per 60 g of dough with a 90 g divided weight gives 20 × 90 / 60 = 30 g per
                     ' piece.
                     FillPortionGrams = array2(1)(j) * (strSplitA(6) / FillRowFields(13))
                 Else

@@ -125,7 +125,7 @@ Partial Module Module1
     Public StrBuff2, PreStrBuff As String
     Public Haigo, Haigo2, PERORG As String
     Public ID2 As String
-    Public GGG, Atta As String
+    Public NewItemsData, Atta As String
     Public IngStrBuff As String
     Public P, P2, C, F, SS, EN, TP, TK, Y1, Y2, Y3 As Decimal
     Public Genka1, Dai2Genka1, ShowGenka1, ShowDai2Genka1 As Decimal

@@ -152,8 +152,8 @@ Public Class Form27
                     FileClose(1)
                 End Try
 
-                ' Renamed marks a rename. OldId and OldName hold the old id and name, and ProductData holds the
-                ' rebuilt product file.
+                ' Renamed marks a rename. OldId and OldName hold the old id and name, and
+                ' ProductData holds the rebuilt product file.
                 Dim Renamed As String = "no"
                 Dim OldId As String = ""
                 Dim OldName As String = ""
