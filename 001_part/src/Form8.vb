@@ -15,7 +15,6 @@ Public Class Form8
             End If
             Dim listbox_count As Integer = 0
             For Each s1 As String In ListBox1.Items
-                str_word1 = s1
                 listbox_count += 1
             Next
 
@@ -56,10 +55,8 @@ Public Class Form8
     ''' </summary>
     Private Sub Form8_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Try
-            Dim str_word As String = ""
             For Each s As String In Form1.ListBox2.Items
-                str_word = s
-                ListBox1.Items.Add(str_word)
+                ListBox1.Items.Add(s)
             Next
         Catch ex As Exception
             MsgBox(ex.Message)

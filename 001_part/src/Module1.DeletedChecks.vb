@@ -11,7 +11,7 @@ Partial Module Module1
     ''' </summary>
     Sub Item_Load_Include_Deled_Check()
 
-        Dim MAX As Integer = 0
+        Dim LineCount As Integer = 0
 
         ' The first pass only counts product lines to size the progress bar. With 40 lines,
         ' Maximum is 40 and there is one PerformStep per line.
@@ -20,7 +20,7 @@ Partial Module Module1
                 FileOpen(2, File2, OpenMode.Input)
                 Do Until EOF(2)
                     StrBuff = LineInput(2)
-                    MAX = MAX + 1
+                    LineCount = LineCount + 1
                 Loop
             End If
 
@@ -33,7 +33,7 @@ Partial Module Module1
 
         ' A missing or empty File2 stops here, before the lists are cleared, so their previous
         ' contents stay.
-        If MAX = 0 Then
+        If LineCount = 0 Then
             MsgBox("製品がひとつも登録されていません。")
             Exit Sub
         End If
@@ -42,7 +42,7 @@ Partial Module Module1
 
             Form1.ToolStripProgressBar1.Visible = True
             Form1.ToolStripProgressBar1.Minimum = 1
-            Form1.ToolStripProgressBar1.Maximum = MAX
+            Form1.ToolStripProgressBar1.Maximum = LineCount
             Form1.ToolStripProgressBar1.Value = 1
             Form1.ToolStripProgressBar1.Step = 1
             Form1.ToolStripStatusLabel1.Text = "処理しています..."
@@ -307,14 +307,14 @@ Partial Module Module1
     ''' </summary>
     Sub Genzairyo_Load_Include_Deled_Check()
 
-        Dim MAX As Integer = 0
+        Dim LineCount As Integer = 0
 
         Try
             If My.Computer.FileSystem.FileExists(File6) = True Then
                 FileOpen(1, File6, OpenMode.Input)
                 Do Until EOF(1)
                     StrBuff = LineInput(1)
-                    MAX = MAX + 1
+                    LineCount = LineCount + 1
                 Loop
             End If
 
@@ -325,7 +325,7 @@ Partial Module Module1
             FileClose(1)
         End Try
 
-        If MAX = 0 Then
+        If LineCount = 0 Then
             MsgBox("自家製原材料がひとつも登録されていません。")
             Exit Sub
         End If
@@ -334,7 +334,7 @@ Partial Module Module1
 
             Form1.ToolStripProgressBar1.Visible = True
             Form1.ToolStripProgressBar1.Minimum = 1
-            Form1.ToolStripProgressBar1.Maximum = MAX
+            Form1.ToolStripProgressBar1.Maximum = LineCount
             Form1.ToolStripProgressBar1.Value = 1
             Form1.ToolStripProgressBar1.Step = 1
             Form1.ToolStripStatusLabel1.Text = "処理しています..."
@@ -398,7 +398,7 @@ Partial Module Module1
                                 Form1.ListBox6.Items.Add(BuffArray1(2) & "," & BuffArray1(0) & "," & BuffArray1(1) & JikaAddWord & "▼")
                             End If
                         End If
-                        ' Steps once per house-made line, matching MAX from the counting pass.
+                        ' Steps once per house-made line, matching LineCount from the counting pass.
                         Form1.ToolStripProgressBar1.PerformStep()
                     Loop
                 Catch ex As Exception

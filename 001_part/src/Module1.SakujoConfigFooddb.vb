@@ -13,19 +13,19 @@ Partial Module Module1
 
     Public Sub GenSakujo(Id As String)
 
-        Dim a
-        Dim b As String
+        Dim Answer
+        Dim Found As String
         Dim newfile As String
         Dim splitrecord As String()
         Dim IngImage As String = ""
-        a = MsgBox("削除してもよろしいですか？" & vbNewLine & vbNewLine & "削除すると、削除した原材料が、登録済の製品、自家製原材料に使用されている場合、それらの原価や熱量が正確に計算できなくなります。", vbOKCancel, "削除の確認")
-        If a = vbOK Then
+        Answer = MsgBox("削除してもよろしいですか？" & vbNewLine & vbNewLine & "削除すると、削除した原材料が、登録済の製品、自家製原材料に使用されている場合、それらの原価や熱量が正確に計算できなくなります。", vbOKCancel, "削除の確認")
+        If Answer = vbOK Then
             If My.Computer.FileSystem.DirectoryExists(Dir) = False Then
                 My.Computer.FileSystem.CreateDirectory(Dir)
             End If
 
             newfile = ""
-            b = ""
+            Found = ""
 
             If My.Computer.FileSystem.FileExists(File) Then '存在チェック（または、エラー処理）（ファイル）
                 'ここから存在チェック処理
@@ -36,12 +36,12 @@ Partial Module Module1
                         ' Only sets a flag. Every line is read, and a match anywhere counts,
                         ' including a duplicate Id.
                         If splitrecord(0) = Id Then
-                            b = "a"
+                            Found = "a"
                         End If
                     Loop
                     ' Exit Sub inside the Try still runs the Finally, so file number 3 is closed
                     ' on this early return.
-                    If Not b = "a" Then
+                    If Not Found = "a" Then
                         MsgBox("処理しようとしているデータはすでに削除されています。", vbOKOnly, "お知らせ")
                         Exit Sub
                     End If
@@ -119,19 +119,19 @@ Partial Module Module1
 
     Public Sub JikaGenSakujo(Id As String)
 
-        Dim a
-        Dim b As String
+        Dim Answer
+        Dim Found As String
         Dim newfile As String
         Dim splitrecord As String()
         Dim IngImage As String = ""
-        a = MsgBox("削除してもよろしいですか？" & vbNewLine & vbNewLine & "削除すると、削除した自家製原材料が、登録済の製品に使用されている場合、その原価や熱量が正確に計算できなくなります。", vbOKCancel, "削除の確認")
-        If a = vbOK Then
+        Answer = MsgBox("削除してもよろしいですか？" & vbNewLine & vbNewLine & "削除すると、削除した自家製原材料が、登録済の製品に使用されている場合、その原価や熱量が正確に計算できなくなります。", vbOKCancel, "削除の確認")
+        If Answer = vbOK Then
             If My.Computer.FileSystem.DirectoryExists(Dir) = False Then
                 My.Computer.FileSystem.CreateDirectory(Dir)
             End If
 
             newfile = ""
-            b = ""
+            Found = ""
 
             If My.Computer.FileSystem.FileExists(File6) Then '存在チェック（または、エラー処理）（ファイル）
                 'ここから存在チェック処理
@@ -140,10 +140,10 @@ Partial Module Module1
                     Do While Not EOF(3)
                         splitrecord = Split(LineInput(3), ",")
                         If splitrecord(0) = Id Then
-                            b = "a"
+                            Found = "a"
                         End If
                     Loop
-                    If Not b = "a" Then
+                    If Not Found = "a" Then
                         MsgBox("処理しようとしているデータはすでに削除されています。", vbOKOnly, "お知らせ")
                         Exit Sub
                     End If
